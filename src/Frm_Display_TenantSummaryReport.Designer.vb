@@ -1,0 +1,81 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_Display_TenantSummaryReport
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim ReportDataSource1 As Microsoft.Reporting.WinForms.ReportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_Display_TenantSummaryReport))
+        Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer()
+        Me.DataSet_Tenant = New OgaLandlord.DataSet_Tenant()
+        Me.RentBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.RentTableAdapter = New OgaLandlord.DataSet_TenantTableAdapters.RentTableAdapter()
+        CType(Me.DataSet_Tenant, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RentBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ReportViewer1
+        '
+        Me.ReportViewer1.Dock = System.Windows.Forms.DockStyle.Fill
+        ReportDataSource1.Name = "DataSetTenantSummary"
+        ReportDataSource1.Value = Me.RentBindingSource
+        Me.ReportViewer1.LocalReport.DataSources.Add(ReportDataSource1)
+        Me.ReportViewer1.LocalReport.ReportEmbeddedResource = "OgaLandlord.Rpt_Tenant.rdlc"
+        Me.ReportViewer1.Location = New System.Drawing.Point(0, 0)
+        Me.ReportViewer1.Name = "ReportViewer1"
+        Me.ReportViewer1.Size = New System.Drawing.Size(776, 533)
+        Me.ReportViewer1.TabIndex = 0
+        '
+        'DataSet_Tenant
+        '
+        Me.DataSet_Tenant.DataSetName = "DataSet_Tenant"
+        Me.DataSet_Tenant.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
+        '
+        'RentBindingSource
+        '
+        Me.RentBindingSource.DataMember = "Rent"
+        Me.RentBindingSource.DataSource = Me.DataSet_Tenant
+        '
+        'RentTableAdapter
+        '
+        Me.RentTableAdapter.ClearBeforeFill = True
+        '
+        'Frm_Display_TenantSummaryReport
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(776, 533)
+        Me.Controls.Add(Me.ReportViewer1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "Frm_Display_TenantSummaryReport"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Oga LandLord (Tenant Summary Report)"
+        CType(Me.DataSet_Tenant, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RentBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
+    Friend WithEvents RentBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents DataSet_Tenant As OgaLandlord.DataSet_Tenant
+    Friend WithEvents RentTableAdapter As OgaLandlord.DataSet_TenantTableAdapters.RentTableAdapter
+End Class
