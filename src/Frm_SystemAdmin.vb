@@ -59,7 +59,7 @@ Public Class Frm_SystemAdmin
             OgaLandLordDataReader.Read()
             Dim decryptedString As String
 
-            decryptedString = XORDecryption("YOUR_XOR_KEY", OgaLandLordDataReader.Item("Parameter_Value"))
+            decryptedString = XORDecryption("renlatix", OgaLandLordDataReader.Item("Parameter_Value"))
 
             DataBaseConnector.Close()
 
@@ -78,7 +78,7 @@ Public Class Frm_SystemAdmin
 
             If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
             OgaLandLordCommand = New OleDbCommand(Criteria, DataBaseConnector)
-            OgaLandLordCommand.Parameters.AddWithValue("@Parameter_Value", XOREncryption("YOUR_XOR_KEY", Trim(Txt_NewPassword.Text)))
+            OgaLandLordCommand.Parameters.AddWithValue("@Parameter_Value", XOREncryption("renlatix", Trim(Txt_NewPassword.Text)))
             OgaLandLordCommand.ExecuteNonQuery()
 
             Cursor.Current = Cursors.Default

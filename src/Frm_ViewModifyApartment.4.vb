@@ -121,7 +121,7 @@ Partial Public Class Frm_ViewModifyApartment
                 PropertyMaintenance(count - 1) = PropertyMaintenance(count)
             Next
 
-            ReDim Preserve PropertyMaintenance(count - 1)
+            ReDim Preserve PropertyMaintenance(count - 2)
 
             ' After a delete, the next Add/Update appends instead of overwriting a row.
             NewMainenanceJobFlag = True
@@ -235,7 +235,7 @@ Partial Public Class Frm_ViewModifyApartment
                 ' two jobs already listed, Rows.Count is 3 and the job is stored at index 2.
                 DGV_Jobs.Rows.Add(Trim(Cbo_MaintJobStatus.Text), Trim(Txt_JobSummary.Text))
                 MaxCount = DGV_Jobs.Rows.Count
-                ReDim Preserve PropertyMaintenance(MaxCount)
+                ReDim Preserve PropertyMaintenance(MaxCount - 1)
                 PropertyMaintenance(MaxCount - 1) = New Job_Class
                 PropertyMaintenance(MaxCount - 1).Maintenance_Type = Cbo_MaintType.Text
                 PropertyMaintenance(MaxCount - 1).Job_Summary = Txt_JobSummary.Text
