@@ -25,7 +25,7 @@ Public MustInherit Class FormTest
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Stop()
+        Dim Failure As Exception = UI.Stop()
         For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Open.Dispose()
         Next
@@ -33,16 +33,17 @@ Public MustInherit Class FormTest
             FormProperty.SetValue(Forms, Nothing)
         Next
         If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
+        If Failure IsNot Nothing Then Throw New Exception("A form handler failed", Failure)
     End Sub
 End Class
 
 Public NotInheritable Class Db
-    Public Shared ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ogalandlord-tests-" & Process.GetCurrentProcess().Id)
+    ' tests/run points XDG_CONFIG_HOME, Mono's ApplicationData, at a folder of the test run's own.
+    Public Shared ReadOnly Folder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
     Private Shared ReadOnly Template As String = Path.Combine(Folder, "seeded.db")
 
     Shared Sub New()
         Directory.CreateDirectory(Folder)
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Folder)
         Using Connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Template)
             Connection.Open()
             Using Command As New Mono.Data.Sqlite.SqliteCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OgaLandLord.sql")), Connection)
@@ -74,15 +75,21 @@ Public NotInheritable Class UI
     Private Shared ReadOnly Handlers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private Shared ReadOnly Answered As New HashSet(Of Form)
     Private Shared WithEvents Ticker As New Timer With {.Interval = 40}
+    Private Shared Started As Date
+    Private Shared Failure As Exception
 
     Public Shared Sub Start()
         Messages.Clear() : Answers.Clear() : Handlers.Clear() : Answered.Clear()
+        Failure = Nothing
+        Started = Date.Now
         Ticker.Start()
     End Sub
 
-    Public Shared Sub [Stop]()
+    ''' <summary>Stops the driver and returns what failed in a form handler, if anything.</summary>
+    Public Shared Function [Stop]() As Exception
         Ticker.Stop()
-    End Sub
+        Return Failure
+    End Function
 
     ''' <summary>Answers the next message boxes in turn; a box with no answer queued gets OK, else No.</summary>
     Public Shared Sub Answer(ByVal ParamArray Results() As DialogResult)
@@ -91,25 +98,52 @@ Public NotInheritable Class UI
         Next
     End Sub
 
-    ''' <summary>Runs Handler once, the first time a form of type T is shown (modal forms included).</summary>
+    ''' <summary>Runs Handler once, the first time a form of type T is shown (modal forms included).
+    ''' A handler that throws fails the test and closes its form.</summary>
     Public Shared Sub [When](Of T As Form)(ByVal Handler As Action(Of T))
         Handlers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) Handler(CType(f, T))))
     End Sub
 
+    ''' <summary>Clicks a control as a user does: buttons through PerformClick, others through OnClick.</summary>
+    Public Shared Sub Click(ByVal Target As Control)
+        If TypeOf Target Is Button Then
+            CType(Target, Button).PerformClick()
+        Else
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+        End If
+    End Sub
+
+    Private Shared Function Named(ByVal Button As Button, ByVal Name As String) As Boolean
+        Return Button.Text.Replace("&", "") = Name
+    End Function
+
     Private Shared Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        If (Date.Now - Started).TotalSeconds > 60 Then
+            ' A test left hanging on a form that no handler closes: close every form and fail it.
+            If Failure Is Nothing Then Failure = New TimeoutException("Forms still open after 60 s: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name)))
+            For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                Open.Close()
+            Next
+            Return
+        End If
         For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not Open.Visible OrElse Answered.Contains(Open) Then Continue For
             If Open.GetType().Name = "MessageBoxForm" Then
                 Answered.Add(Open)
                 Messages.Add(Open.Text & ": " & CStr(Open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Open)))
-                Dim Buttons = Open.Controls.OfType(Of Button)().ToList()
-                Dim Wanted As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), If(Buttons.Any(Function(b) b.DialogResult = DialogResult.OK), DialogResult.OK, DialogResult.No))
-                Buttons.First(Function(b) b.DialogResult = Wanted).PerformClick()
+                Dim Buttons = CType(Open.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Open), Button()).Where(Function(b) b IsNot Nothing).ToList()
+                Dim Wanted As String = If(Answers.Count > 0, Answers.Dequeue(), If(Buttons.Any(Function(b) Named(b, "OK")), DialogResult.OK, DialogResult.No)).ToString()
+                Buttons.First(Function(b) Named(b, Wanted)).PerformClick()
             Else
                 Dim Handler = Handlers.FirstOrDefault(Function(h) h.Key Is Open.GetType())
                 If Handler.Key Is Nothing Then Continue For
                 Handlers.Remove(Handler)
-                Handler.Value.Invoke(Open)
+                Try
+                    Handler.Value.Invoke(Open)
+                Catch ex As Exception
+                    If Failure Is Nothing Then Failure = ex
+                    Open.Close()
+                End Try
             End If
         Next
     End Sub
