@@ -46,6 +46,8 @@ Public Class AccessSqlTests
         Return Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" | ", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)))).ToList()
     End Function
 
+    ' [T]![C] names, & joining, Trim, Max and Last of dates read as dates, Former_Tenant read as
+    ' Yes/No (Musa Bello is left out).
     <Fact>
     Public Sub DashboardListsApartmentsAndTheTenanciesExpiringAndRunning()
         SeedTenancies()
@@ -60,6 +62,7 @@ Public Class AccessSqlTests
             "Running Tenancy  | Flat 3 : Palm Court | Chidi Eze: Tenancy would expire on " & ShortDate(200)}, Rows(LaunchPad.DGV_Notification))
     End Sub
 
+    ' Ordered by Max(Tenancy_End), shown as short dates, red when ended; no rent, no row.
     <Fact>
     Public Sub TenantListingShowsEachTenantWithRentByLatestTenancyEnd()
         SeedTenancies()
@@ -105,6 +108,8 @@ Public Class AccessSqlTests
         UI.Click(LaunchPad.PicApartment)
     End Sub
 
+    ' Documents are saved with Module 'APARTMENT' and read where [Module]='Apartment'; jobs are
+    ' selected as [Maintenance.X] and read back by the names "Maintenance.X"; memo text by GetChars.
     <Fact>
     Public Sub ApartmentViewFindsItsDocumentsAndJobsWrittenInCapitals()
         SeedTenancies()
@@ -129,6 +134,8 @@ Public Class AccessSqlTests
         Assert.Equal("Two rooms", Description.Trim())
     End Sub
 
+    ' Sum over Currency, IIf, DateDiff('d', ...) with CDate and Now; the report's DataAdapter.Fill
+    ' with a ? parameter and names joined by +.
     <Fact>
     Public Sub ApartmentAnalysisAndOverviewReportSumTheAmountsPaid()
         SeedTenancies()
@@ -156,6 +163,44 @@ Public Class AccessSqlTests
         Assert.Contains("1 | Ada  Okafor | 12000.5 | " & Date.Today.AddDays(-35).ToString() & " | " & Date.Today.AddDays(10).ToString() & " | 2", Report)
     End Sub
 
+    ' New Property writes the date as culture text ('03/04/2021' is 3 April in en-GB) and the cost
+    ' as the text typed, '1,500.00'; the view reads them back as a Date and a Currency.
+    <Fact>
+    Public Sub PropertyDateAndCostInTheUsersCultureAreStoredAndReadBack()
+        Dim Culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
+        Try
+            Dim LaunchPad As Frm_LaunchPad = LogIn()
+            Dim Shown As String = Nothing
+            UI.When(Of Frm_NewProperty)(Sub(n)
+                                            n.Txt_PropertyName.Text = "Palm Court"
+                                            n.Rtx_PropertyAddress.Text = "1 Palm Road"
+                                            n.Rtx_PropertyDescription.Text = "Six flats"
+                                            n.DTP_AcquisitionDate.Value = New Date(2021, 4, 3)
+                                            n.Txt_AcquisitionCost.Text = "1,500.00"
+                                            UI.Answer(DialogResult.OK, DialogResult.No)
+                                            Later(n, AddressOf n.Btn_Save.PerformClick)
+                                        End Sub)
+            UI.When(Of Frm_ViewModifyProperty)(Sub(v)
+                                                   Shown = v.DTP_AcquisitionDate.Value.ToString("yyyy-MM-dd") & " | " & v.Txt_AcquisitionCost.Text
+                                                   v.Btn_Close.PerformClick()
+                                               End Sub)
+            UI.When(Of Frm_PropertyListing)(Sub(f) Later(f, Sub()
+                                                                f.Btn_New.PerformClick()
+                                                                f.DGV_Property.CurrentCell = f.DGV_Property.Rows(0).Cells(0)
+                                                                f.Btn_View.PerformClick()
+                                                                f.Btn_Back.PerformClick()
+                                                            End Sub))
+            UI.Click(LaunchPad.PicProperty)
+            Assert.Equal({"Oga LandLord: 'Palm Court' Saved", "OgaLandlord: Do you wish to register another property?"}, UI.Messages)
+            Assert.Equal("2021-04-03 00:00:00 | 1500 | " & Date.Today.ToString("yyyy-MM-dd"), Db.Scalar("SELECT Acquisition_Date || ' | ' || Acquisition_Cost || ' | ' || substr(Last_Updated, 1, 10) FROM Property"))
+            Assert.Equal("2021-04-03 | 1,500.00", Shown)
+        Finally
+            Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
+    ' Like ACE, the connection fails when the file is missing and makes none.
     <Fact>
     Public Sub MissingDatabaseFileIsReportedAndNotCreated()
         Dim DbFile As String = Path.Combine(Db.Folder, "OgaLandLord.accdb")
