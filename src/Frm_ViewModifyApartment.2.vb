@@ -194,9 +194,7 @@ Partial Public Class Frm_ViewModifyApartment
             Dim DisplayCommand5 As OleDbCommand = New OleDbCommand(SQLstring, DataBaseConnector)
             DisplayCommandReader = DisplayCommand5.ExecuteReader()
             While DisplayCommandReader.Read
-                ' Document_ID is kept as a third cell so each row can be traced back to its
-                ' database record.
-                DGV_Document.Rows.Add(DisplayCommandReader("Document_Description"), DisplayCommandReader("Document_Location"), DisplayCommandReader("Document_ID"))
+                DGV_Document.Rows.Add(DisplayCommandReader("Document_Description"), DisplayCommandReader("Document_Location"))
             End While
             DisplayCommandReader.Close()
 

@@ -138,12 +138,16 @@ Public NotInheritable Class UI
                 Dim Handler = Handlers.FirstOrDefault(Function(h) h.Key Is Open.GetType())
                 If Handler.Key Is Nothing Then Continue For
                 Handlers.Remove(Handler)
-                Try
-                    Handler.Value.Invoke(Open)
-                Catch ex As Exception
-                    If Failure Is Nothing Then Failure = ex
-                    Open.Close()
-                End Try
+                ' Run after this tick: Mono fires no tick while one runs, so a form that the
+                ' handler opens with ShowDialog would get no handler of its own.
+                Open.BeginInvoke(New MethodInvoker(Sub()
+                                                       Try
+                                                           Handler.Value.Invoke(Open)
+                                                       Catch ex As Exception
+                                                           If Failure Is Nothing Then Failure = ex
+                                                           Open.Close()
+                                                       End Try
+                                                   End Sub))
             End If
         Next
     End Sub
