@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports OgaLandlord
 
 Public Class ApartmentTests
@@ -33,7 +32,7 @@ Public Class ApartmentTests
 
     ''' <summary>Opens the listing from the launch pad's Apartment menu and runs Handler on it.</summary>
     Private Shared Sub FromApartmentMenu(ByVal Handler As Action(Of Frm_ApartmentListing))
-        Dim LaunchPad As Frm_LaunchPad = LogIn()
+        Dim LaunchPad As Frm_LaunchPad = If(Forms.Frm_LaunchPad.Pan_Menu.Visible, Forms.Frm_LaunchPad, LogIn())
         UI.When(Of Frm_ApartmentListing)(Sub(l)
                                              Handler(l)
                                              l.Btn_Back.PerformClick()
@@ -43,14 +42,17 @@ Public Class ApartmentTests
 
     ''' <summary>Opens apartment 1 with the listing's View button and runs Handler on the form.</summary>
     Private Shared Sub ViewApartment(ByVal Handler As Action(Of Frm_ViewModifyApartment))
+        Dim Shown As Boolean = False
         FromApartmentMenu(Sub(l)
                               UI.When(Of Frm_ViewModifyApartment)(Sub(v)
+                                                                      Shown = True
                                                                       Handler(v)
                                                                       If v.Visible Then v.Btn_Close.PerformClick()
                                                                   End Sub)
                               l.DGV_Apartment.CurrentCell = l.DGV_Apartment.Rows(0).Cells(1)
                               l.Btn_View.PerformClick()
                           End Sub)
+        Assert.True(Shown)
     End Sub
 
     ' The visible cells of each row, joined with "|".
@@ -76,10 +78,17 @@ Public Class ApartmentTests
                                                                n.Txt_DocumentDescription.Text = "Lease"
                                                                n.Txt_DocumentLocation.Text = "/docs/lease.pdf"
                                                                n.Btn_Add.PerformClick()
-                                                               UI.Answer(DialogResult.OK, DialogResult.No)
+                                                               UI.Answer(DialogResult.OK, DialogResult.Yes)
                                                                n.Btn_Save.PerformClick()
+                                                               ' Yes to another apartment keeps the form open, cleared.
+                                                               Assert.True(n.Visible)
+                                                               Assert.Equal({"", "", "Main House"}, {n.Txt_ApartmentName.Text, n.Txt_Rent.Text, n.Cbo_Property.Text})
+                                                               Assert.Equal(0, n.DGV_Document.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                                               n.Btn_Close.PerformClick()
                                                            End Sub)
+                              Assert.False(l.Btn_View.Enabled)
                               l.Btn_New.PerformClick()
+                              Assert.True(l.Btn_View.Enabled)
                               Listed = Cells(l.DGV_Apartment)
                           End Sub)
         Assert.Equal({"Oga LandLord: 'Flat 1: Main House' Saved", "OgaLandlord: Do you wish to register another apartment?"}, UI.Messages)
@@ -104,7 +113,299 @@ Public Class ApartmentTests
                           Assert.True(v.Txt_ApartmentName.ReadOnly)
                           Assert.False(v.Btn_Save.Enabled)
                           Assert.True(v.Btn_Edit.Enabled And v.Btn_Delete.Enabled)
+                          ' Without rent history the analysis shows the rent as entered and no income.
+                          Assert.Equal({"1,000.00", "0.00", "0.00", "0.00", "300.00", "0.00%"},
+                                       {v.Txt_CurrentRent.Text, v.Txt_TotalRentReceived.Text, v.Txt_TotalAgentCommission.Text, v.Txt_TotalLegalFee.Text, v.Txt_ApartmentMaintenanceCost.Text, v.Txt_Occupancy.Text})
                       End Sub)
         Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub EditAndSaveUpdatesTheApartmentAndRecordsItsStatus()
+        SeedApartment()
+        ViewApartment(Sub(v)
+                          v.Btn_Edit.PerformClick()
+                          Assert.False(v.Txt_ApartmentName.ReadOnly)
+                          v.Txt_ApartmentName.Text = "Flat 1A"
+                          v.Rtx_ApartmentDescription.Text = "Three bedrooms"
+                          v.Txt_Rent.Text = "1,200.00"
+                          v.Cbo_RentDuration.SelectedItem = "Yearly"
+                          v.Cbo_ApartmentStatus.SelectedItem = "Occupied"
+                          v.Btn_Save.PerformClick()
+                          Assert.False(v.Visible)
+                      End Sub)
+        Assert.Equal({"Oga LandLord: 'Flat 1A: Main House' updated"}, UI.Messages)
+        Assert.Equal("Flat 1A|1200|Yearly|Occupied", Db.Scalar("SELECT Apartment_Name || '|' || Current_Rent || '|' || Rent_Duration || '|' || Apartment_Status FROM Apartment"))
+        Assert.Contains("Three bedrooms", CStr(Db.Scalar("SELECT Apartment_Description FROM Apartment")))
+        Assert.Equal("Occupied", Db.Scalar("SELECT StatusTracker_Apartment_Status FROM StatusTracker WHERE Apartment_ID = 1"))
+        ' The apartment's inventory, document and job are written back as they were.
+        Assert.Equal("1|1|1", Db.Scalar("SELECT (SELECT Count(*) FROM Inventory) || '|' || (SELECT Count(*) FROM Document) || '|' || (SELECT Count(*) FROM Maintenance WHERE Job_Summary = 'Roof leak' AND Job_Cost = 300)"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheApartmentWithItsInventoryDocumentsAndJobs()
+        SeedApartment()
+        Dim Listed As String() = Nothing
+        FromApartmentMenu(Sub(l)
+                              UI.When(Of Frm_ViewModifyApartment)(Sub(v)
+                                                                      UI.Answer(DialogResult.Yes)
+                                                                      v.Btn_Delete.PerformClick()
+                                                                  End Sub)
+                              l.DGV_Apartment.CurrentCell = l.DGV_Apartment.Rows(0).Cells(1)
+                              l.Btn_View.PerformClick()
+                              Listed = Cells(l.DGV_Apartment)
+                          End Sub)
+        Assert.Equal({"OgaLandlord: Do you wish to delete 'Flat 1'?", "OgaLandlord: 'Flat 1' and all related Document/Inventory have been deleted successfully."}, UI.Messages)
+        Assert.Empty(Listed)
+        Assert.Equal(0L, Db.Scalar("SELECT (SELECT Count(*) FROM Apartment) + (SELECT Count(*) FROM Inventory) + (SELECT Count(*) FROM Document) + (SELECT Count(*) FROM Maintenance)"))
+    End Sub
+
+    <Fact>
+    Public Sub InventoryEditedInTheGridIsSaved()
+        SeedApartment()
+        ViewApartment(Sub(v)
+                          v.Btn_Edit.PerformClick()
+                          v.TabControl1.SelectedTab = v.TabPage_Inventory
+                          Assert.True(v.DGV_Inventory.AllowUserToAddRows)
+                          v.DGV_Inventory.Rows(0).Cells(2).Value = "Bad"
+                          v.DGV_Inventory.Rows.Add("Kitchen", "Cooker", "Good")
+                          v.Btn_Save.PerformClick()
+                      End Sub)
+        Assert.Equal("Furniture|Bed|Bad;Kitchen|Cooker|Good", Db.Scalar("SELECT group_concat(Inventory_Category || '|' || Inventory_Description || '|' || Condition, ';') FROM (SELECT * FROM Inventory WHERE Apartment_ID = 1 ORDER BY Inventory_ID)"))
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceJobsAddedUpdatedAndRemovedAreSavedAsTheyStand()
+        SeedApartment()
+        ViewApartment(Sub(v)
+                          v.Btn_Edit.PerformClick()
+                          v.TabControl1.SelectedTab = v.TabPage_Maintenance
+                          For Each Job As String In {"Paint walls", "Fix tap"}
+                              v.Cbo_MaintType.SelectedItem = "Preventive"
+                              v.Cbo_MaintJobStatus.SelectedItem = "Not Started"
+                              v.Txt_JobSummary.Text = Job
+                              v.Rtx_JobDetails.Text = Job & " in the flat"
+                              v.Txt_JobExecutor.Text = "Tunde"
+                              v.Txt_JobCost.Text = "100"
+                              v.Btn_AddUpdateJob.PerformClick()
+                          Next
+                          Assert.Equal({"Completed|Roof leak", "Not Started|Paint walls", "Not Started|Fix tap"}, Cells(v.DGV_Jobs))
+                          ' Update "Fix tap": the user clicks its row, changes it and presses Add/Update.
+                          v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(2).Cells(1)
+                          UI.Click(v.DGV_Jobs)
+                          Assert.Equal("Fix tap", v.Txt_JobSummary.Text)
+                          v.Cbo_MaintJobStatus.SelectedItem = "Completed"
+                          v.Txt_JobCost.Text = "250"
+                          v.Btn_AddUpdateJob.PerformClick()
+                          Assert.Equal({"Completed|Roof leak", "Not Started|Paint walls", "Completed|Fix tap"}, Cells(v.DGV_Jobs))
+                          ' Remove "Roof leak": the user selects its row and deletes it.
+                          v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(0).Cells(1)
+                          UI.Click(v.DGV_Jobs)
+                          v.DGV_Jobs.Rows.RemoveAt(0)
+                          ' A later update rebuilds the grid from the job list: the removed job stays out.
+                          v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(0).Cells(1)
+                          UI.Click(v.DGV_Jobs)
+                          v.Cbo_MaintJobStatus.SelectedItem = "On Going"
+                          v.Btn_AddUpdateJob.PerformClick()
+                          Assert.Equal({"On Going|Paint walls", "Completed|Fix tap"}, Cells(v.DGV_Jobs))
+                          v.Btn_Save.PerformClick()
+                      End Sub)
+        Assert.Equal({"Oga LandLord: 'Flat 1: Main House' updated"}, UI.Messages)
+        Assert.Equal("Fix tap|Completed|250|Tunde|APARTMENT|1;Paint walls|On Going|100|Tunde|APARTMENT|1",
+                     Db.Scalar("SELECT group_concat(Job_Summary || '|' || Job_Status || '|' || Job_Cost || '|' || Job_Executor || '|' || Module || '|' || Module_ID, ';') FROM (SELECT * FROM Maintenance ORDER BY Job_Summary)"))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsAreAddedShownAndOpened()
+        SeedApartment()
+        ViewApartment(Sub(v)
+                          v.TabControl1.SelectedTab = v.TabPage_Document
+                          v.DGV_Document.CurrentCell = v.DGV_Document.Rows(0).Cells(0)
+                          UI.Click(v.DGV_Document)
+                          Assert.Equal({"Lease", "/docs/lease.pdf"}, {v.Txt_DocumentDescription.Text, v.Txt_DocumentLocation.Text})
+                          v.Btn_OpenDocument.PerformClick()
+                          v.Btn_Edit.PerformClick()
+                          v.Txt_DocumentDescription.Text = "Inspection"
+                          v.Txt_DocumentLocation.Text = "/docs/inspection.pdf"
+                          v.Btn_Add.PerformClick()
+                          Assert.Equal({"Lease|/docs/lease.pdf", "Inspection|/docs/inspection.pdf"}, Cells(v.DGV_Document))
+                          v.Btn_Save.PerformClick()
+                      End Sub)
+        Assert.Equal("Lease|/docs/lease.pdf;Inspection|/docs/inspection.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM (SELECT * FROM Document WHERE Module = 'APARTMENT' AND Module_ID = 1 ORDER BY Document_ID)"))
+        Dim Opened As String = IO.Path.Combine(Db.Folder, "opened.txt")
+        For Wait As Integer = 1 To 50
+            If IO.File.Exists(Opened) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal({"/docs/lease.pdf"}, IO.File.ReadAllLines(Opened))
+    End Sub
+
+    ' Rent history of apartment 1: tenant Ada Obi registered through the Tenant menu with a first
+    ' rent for days -200 to -100 (ended), and a renewal running since day -50, put straight
+    ' into the database (rent payment is the tenant form's job).
+    Private Shared Sub RegisterTenantWithRentHistory()
+        Dim LaunchPad As Frm_LaunchPad = LogIn()
+        UI.When(Of Frm_TenantListing)(Sub(l)
+                                          UI.When(Of Frm_NewTenant)(Sub(n)
+                                                                        n.Txt_TenantLastName.Text = "Obi"
+                                                                        n.Txt_TenantOtherNames.Text = "Ada"
+                                                                        n.Cbo_TenantSex.SelectedItem = "Female"
+                                                                        n.Txt_TenantPhone.Text = "0803"
+                                                                        n.Txt_TenantProfession.Text = "Nurse"
+                                                                        n.Txt_TenantOfficeName.Text = "Clinic"
+                                                                        n.Rtx_TenantOfficeAddress.Text = "1 Road"
+                                                                        n.Cbo_TenantMaritalStatus.SelectedItem = "Single"
+                                                                        n.Tab_TenantData.SelectedTab = n.TabPage_Rent
+                                                                        n.Cbo_ApartmentProperty.SelectedItem = "Flat 1 : Main House"
+                                                                        n.DTP_TenancyStart.Value = Today.AddDays(-200)
+                                                                        n.DTP_TenancyEnds.Value = Today.AddDays(-100)
+                                                                        n.Txt_RentPaid.Text = "6000"
+                                                                        n.Txt_AgentCommission.Text = "600"
+                                                                        n.Txt_LegalFee.Text = "300"
+                                                                        n.Btn_ProcessPayment.PerformClick()
+                                                                        UI.Answer(DialogResult.OK, DialogResult.No)
+                                                                        n.Btn_Save.PerformClick()
+                                                                    End Sub)
+                                          l.Btn_New.PerformClick()
+                                          l.Btn_Back.PerformClick()
+                                      End Sub)
+        UI.Click(LaunchPad.PicTenant)
+        Assert.Equal({"Oga LandLord: New tenant 'Ada Obi' Saved", "OgaLandlord: Do you wish to register another tenant?"}, UI.Messages)
+        UI.Messages.Clear()
+        Assert.Equal("6000|600|300|" & Day(-200) & "|" & Day(-100) & "|1", Db.Scalar("SELECT Rent_Paid || '|' || Agent_Commission || '|' || Legal_Fee || '|' || Tenancy_Start || '|' || Tenancy_End || '|' || Apartment_ID FROM Rent"))
+        Db.Scalar("INSERT INTO Rent (Tenant_ID, Rent_Paid, Agent_Commission, Legal_Fee, Tenancy_Start, Tenancy_End, Apartment_ID) VALUES (1, 3000, 300, 150, '" & Day(-50) & "', '" & Day(130) & "', 1);")
+    End Sub
+
+    <Fact>
+    Public Sub AnalysisShowsRentFiguresMaintenanceCostOccupancyAndRentalHistory()
+        SeedApartment()
+        RegisterTenantWithRentHistory()
+        ViewApartment(Sub(v)
+                          Assert.Equal({"12,000.00", "9,000.00", "900.00", "450.00", "300.00", "75.00%"},
+                                       {v.Txt_CurrentRent.Text, v.Txt_TotalRentReceived.Text, v.Txt_TotalAgentCommission.Text, v.Txt_TotalLegalFee.Text, v.Txt_ApartmentMaintenanceCost.Text, v.Txt_Occupancy.Text})
+                          Assert.Equal({"Ada Obi|" & Today.AddDays(-50).ToShortDateString() & "|" & Today.AddDays(130).ToShortDateString() & "|3,000.00",
+                                        "Ada Obi|" & Today.AddDays(-200).ToShortDateString() & "|" & Today.AddDays(-100).ToShortDateString() & "|6,000.00"}, Cells(v.DGV_RentalHistory))
+                      End Sub)
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub OverviewReportShowsTheAnalysisFiguresAndTenancies()
+        SeedApartment()
+        RegisterTenantWithRentHistory()
+        Dim Report As String = Nothing
+        ViewApartment(Sub(v)
+                          UI.When(Of Frm_Display_ApartmentOverviewReport)(Sub(r)
+                                                                              Report = r.ReportViewer1.Text
+                                                                              r.Close()
+                                                                          End Sub)
+                          v.TabControl1.SelectedTab = v.TabPage_Analysis
+                          v.Btn_Print.PerformClick()
+                      End Sub)
+        For Each Line As String In {"PropertyName: Main House", "ApartmentName: Flat 1", "Rent: Current Rent: 12,000.00 (Monthly)", "ManagingAgent: Agent: Acme Agents", "ApartmentStatus: Occupied",
+                                    "TotalRentReceived: Total Rent Received: 9,000.00", "TotalAgentCommission: Total Agent Commission Paid: 900.00", "TotalLegalFee: Total Legal Fees Paid: 450.00",
+                                    "TotalMaintenanceCost: Total Maintenance Cost: 300.00", "OccupancyRate: Apartment Occupancy Rate: 75.00%", "ApartmentFullName: Flat 1: Main House", "[ApartmentAnal]"}
+            Assert.Contains(Line & Environment.NewLine, Report)
+        Next
+        Assert.Matches("\n1 \| Ada Obi \| 3000[.0]* \| [^|]+ \| [^|]+ \| 2\r?\n1 \| Ada Obi \| 6000[.0]* \| [^|]+ \| [^|]+ \| 1", Report)
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub InventoryReportListsTheItemsUnderTheApartmentHeading()
+        SeedApartment()
+        Db.Scalar("INSERT INTO Inventory (Inventory_Category, Inventory_Description, Apartment_ID, Condition) VALUES ('Appliance', 'Fridge', 1, 'Bad');")
+        Dim Report As String = Nothing
+        ViewApartment(Sub(v)
+                          UI.When(Of Frm_Display_ApartmentInventoryReport)(Sub(r)
+                                                                               Report = r.ReportViewer1.Text
+                                                                               r.Close()
+                                                                           End Sub)
+                          v.TabControl1.SelectedTab = v.TabPage_Inventory
+                          v.Btn_Print_Inventory.PerformClick()
+                      End Sub)
+        For Each Line As String In {"PropertyName: Main House", "ApartmentName: Flat 1", "ApartmentNotes: Top floor", "ManagingAgent: Agent: Acme Agents", "ApartmentStatus: Vacant",
+                                    "ApartmentFullName: Flat 1: Main House", "[ApartmentInventory]"}
+            Assert.Contains(Line & Environment.NewLine, Report)
+        Next
+        Assert.Matches("\n2 \| Appliance \| Fridge \| 1 \| [^|]* \| Bad\r?\n1 \| Furniture \| Bed \| 1 \| [^|]* \| Good", Report)
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub RegisterRefusesEachMissingEntryInTurnAndSavesNothing()
+        SeedPropertyAndAgent()
+        FromApartmentMenu(Sub(l)
+                              UI.When(Of Frm_NewApartment)(Sub(n)
+                                                               Dim Steps As Action() = {
+                                                                   Sub() n.Cbo_Property.SelectedItem = "Main House",
+                                                                   Sub() n.Txt_ApartmentName.Text = "Flat 1",
+                                                                   Sub() n.Rtx_ApartmentDescription.Text = "Two bedrooms",
+                                                                   Sub() n.Txt_Rent.Text = "a lot",
+                                                                   Sub() n.Txt_Rent.Text = "1500",
+                                                                   Sub() n.Cbo_RentDuration.SelectedItem = "Monthly"}
+                                                               n.Btn_Save.PerformClick()
+                                                               For Each [Step] As Action In Steps
+                                                                   [Step]()
+                                                                   n.Btn_Save.PerformClick()
+                                                               Next
+                                                               n.TabControl1.SelectedTab = n.TabPage_Document
+                                                               n.Btn_Add.PerformClick()
+                                                               n.Txt_DocumentDescription.Text = "Lease"
+                                                               n.Btn_Add.PerformClick()
+                                                               Assert.Equal(0, n.DGV_Document.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                                               n.Btn_Close.PerformClick()
+                                                           End Sub)
+                              l.Btn_New.PerformClick()
+                          End Sub)
+        Assert.Equal({"Select a property from the list!.", "Enter apartment name!.", "Enter a description for the apartment!.", "Enter current rent for the apartment!.", "Enter current rent for the apartment!.",
+                      "Select rent duration from list!.", "Select agent from list!.", "Enter a description for the document!.", "Select or Enter document location!."}.Select(Function(m) "Invalid Entry: " & m), UI.Messages)
+        Assert.Equal(0L, Db.Scalar("SELECT Count(*) FROM Apartment"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksFirstAndIsRefusedForAnApartmentWithRentHistory()
+        SeedApartment()
+        RegisterTenantWithRentHistory()
+        ViewApartment(Sub(v)
+                          UI.Answer(DialogResult.No)
+                          v.Btn_Delete.PerformClick()
+                          UI.Answer(DialogResult.Yes)
+                          v.Btn_Delete.PerformClick()
+                      End Sub)
+        Assert.Equal({"OgaLandlord: Do you wish to delete 'Flat 1'?", "OgaLandlord: Do you wish to delete 'Flat 1'?", "OgaLandlord: Sorry apartment 'Flat 1' cannot be deleted due to it's rental history."}, UI.Messages)
+        Assert.Equal("1|1|1|1", Db.Scalar("SELECT (SELECT Count(*) FROM Apartment) || '|' || (SELECT Count(*) FROM Inventory) || '|' || (SELECT Count(*) FROM Document) || '|' || (SELECT Count(*) FROM Maintenance)"))
+    End Sub
+
+    <Fact>
+    Public Sub EditRefusesAnIncompleteApartmentOrJob()
+        SeedApartment()
+        ViewApartment(Sub(v)
+                          v.Btn_Edit.PerformClick()
+                          v.Txt_ApartmentName.Text = ""
+                          v.Btn_Save.PerformClick()
+                          v.Txt_ApartmentName.Text = "Flat 1"
+                          v.Rtx_ApartmentDescription.Text = " "
+                          v.Btn_Save.PerformClick()
+                          v.Rtx_ApartmentDescription.Text = "Two bedrooms"
+                          v.Txt_Rent.Text = ""
+                          v.Btn_Save.PerformClick()
+                          v.TabControl1.SelectedTab = v.TabPage_Maintenance
+                          Dim Steps As Action() = {
+                              Sub() v.Cbo_MaintType.SelectedItem = "Breakdown",
+                              Sub() v.Cbo_MaintJobStatus.SelectedItem = "On Going",
+                              Sub() v.Txt_JobSummary.Text = "Fix door",
+                              Sub() v.Rtx_JobDetails.Text = "Hinge",
+                              Sub() v.Txt_JobExecutor.Text = "Tunde"}
+                          v.Btn_AddUpdateJob.PerformClick()
+                          For Each [Step] As Action In Steps
+                              [Step]()
+                              v.Btn_AddUpdateJob.PerformClick()
+                          Next
+                          Assert.Equal({"Completed|Roof leak"}, Cells(v.DGV_Jobs))
+                      End Sub)
+        Assert.Equal({"Enter apartment name!.", "Enter a description for the apartment!.", "Enter current rent for the apartment!.",
+                      "Select maintenance type from the list!.", "Select current status of job from the list!.", "Enter job summary!.", "Enter job details!.", "Enter job executor's name!.", "Enter job cost!."}.Select(Function(m) "Invalid Entry: " & m), UI.Messages)
+        Assert.Equal("Flat 1|1", Db.Scalar("SELECT Apartment_Name || '|' || (SELECT Count(*) FROM Maintenance) FROM Apartment"))
     End Sub
 End Class
