@@ -138,12 +138,17 @@ Public NotInheritable Class UI
                 Dim Handler = Handlers.FirstOrDefault(Function(h) h.Key Is Open.GetType())
                 If Handler.Key Is Nothing Then Continue For
                 Handlers.Remove(Handler)
-                Try
-                    Handler.Value.Invoke(Open)
-                Catch ex As Exception
-                    If Failure Is Nothing Then Failure = ex
-                    Open.Close()
-                End Try
+                ' Run after this tick returns: Mono fires no timer tick while one is running, so a
+                ' handler run inside the tick could not see the message boxes or forms it opens.
+                Dim Target As Form = Open
+                Open.BeginInvoke(New MethodInvoker(Sub()
+                                                       Try
+                                                           Handler.Value.Invoke(Target)
+                                                       Catch ex As Exception
+                                                           If Failure Is Nothing Then Failure = ex
+                                                           Target.Close()
+                                                       End Try
+                                                   End Sub))
             End If
         Next
     End Sub
