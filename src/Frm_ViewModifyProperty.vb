@@ -74,6 +74,8 @@ Public Class Frm_ViewModifyProperty
             EventByPassFlag = True
             DGV_Jobs.Rows.Clear()
             EventByPassFlag = False
+            iSelectedRow = -1
+            NewMainenanceJobFlag = True
 
             Cursor.Current = Cursors.WaitCursor
 
