@@ -55,6 +55,7 @@ Public NotInheritable Class Db
     Public Shared Sub Reset()
         If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
         File.Copy(Template, Path.Combine(Folder, "OgaLandLord.accdb"), True)
+        File.Delete(Path.Combine(Folder, "opened.txt"))
     End Sub
 
     ''' <summary>The first column of the first row of a query, read straight from the database file.</summary>
