@@ -71,6 +71,8 @@ Partial Public Class Frm_ViewModifyApartment
             EventByPassFlag = True
             DGV_Jobs.Rows.Clear()
             EventByPassFlag = False
+            iSelectedRow = -1
+            NewMainenanceJobFlag = True
             Cbo_Property.Items.Clear()
             Dim SQLstring As String
 

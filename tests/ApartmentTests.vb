@@ -40,8 +40,8 @@ Public Class ApartmentTests
         UI.Click(LaunchPad.PicApartment)
     End Sub
 
-    ''' <summary>Opens apartment 1 with the listing's View button and runs Handler on the form.</summary>
-    Private Shared Sub ViewApartment(ByVal Handler As Action(Of Frm_ViewModifyApartment))
+    ''' <summary>Opens the apartment in listing row Row (apartment 1 by default) with the listing's View button and runs Handler on the form.</summary>
+    Private Shared Sub ViewApartment(ByVal Handler As Action(Of Frm_ViewModifyApartment), Optional ByVal Row As Integer = 0)
         Dim Shown As Boolean = False
         FromApartmentMenu(Sub(l)
                               UI.When(Of Frm_ViewModifyApartment)(Sub(v)
@@ -49,7 +49,7 @@ Public Class ApartmentTests
                                                                       Handler(v)
                                                                       If v.Visible Then v.Btn_Close.PerformClick()
                                                                   End Sub)
-                              l.DGV_Apartment.CurrentCell = l.DGV_Apartment.Rows(0).Cells(1)
+                              l.DGV_Apartment.CurrentCell = l.DGV_Apartment.Rows(Row).Cells(1)
                               l.Btn_View.PerformClick()
                           End Sub)
         Assert.True(Shown)
@@ -213,6 +213,35 @@ Public Class ApartmentTests
         Assert.Equal({"Oga LandLord: 'Flat 1: Main House' updated"}, UI.Messages)
         Assert.Equal("Fix tap|Completed|250|Tunde|APARTMENT|1;Paint walls|On Going|100|Tunde|APARTMENT|1",
                      Db.Scalar("SELECT group_concat(Job_Summary || '|' || Job_Status || '|' || Job_Cost || '|' || Job_Executor || '|' || Module || '|' || Module_ID, ';') FROM (SELECT * FROM Maintenance ORDER BY Job_Summary)"))
+    End Sub
+
+    <Fact>
+    Public Sub AJobLookedAtOnOneApartmentStaysWithThatApartment()
+        SeedApartment()
+        Db.Scalar("INSERT INTO Apartment (Property_ID, Apartment_Name, Apartment_Description, Apartment_Notes, Current_Rent, Rent_Duration, Agent_ID, Last_Updated, Apartment_Status, Rentable) VALUES " &
+                  "(1, 'Flat 2', '" & Rtf("One bedroom") & "', '" & Rtf("Ground floor") & "', 800, 'Monthly', 1, '" & Day(0) & "', 'Vacant', '" & Day(-200) & "');" &
+                  "INSERT INTO Maintenance (Maintenance_Type, Job_Summary, Job_Details, Job_Cost, Job_Start, Job_End, Job_Executor, Job_ExecutorPhone, Job_Status, Module, Module_ID, Last_Updated) VALUES " &
+                  "('Breakdown', 'Blocked drain', '" & Rtf("Clear the drain") & "', 50, '" & Day(-5) & "', '" & Day(-4) & "', 'Bob', '555', 'Completed', 'APARTMENT', 2, '" & Day(-4) & "');")
+        ViewApartment(Sub(v)
+                          v.TabControl1.SelectedTab = v.TabPage_Maintenance
+                          v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(0).Cells(1)
+                          UI.Click(v.DGV_Jobs)
+                          v.Btn_Close.PerformClick()
+                      End Sub)
+        ViewApartment(Sub(v)
+                          v.Btn_Edit.PerformClick()
+                          v.TabControl1.SelectedTab = v.TabPage_Maintenance
+                          v.Cbo_MaintType.SelectedItem = "Preventive"
+                          v.Cbo_MaintJobStatus.SelectedItem = "Not Started"
+                          v.Txt_JobSummary.Text = "Fix tap"
+                          v.Rtx_JobDetails.Text = "Kitchen tap"
+                          v.Txt_JobExecutor.Text = "Tunde"
+                          v.Txt_JobCost.Text = "100"
+                          v.Btn_AddUpdateJob.PerformClick()
+                          Assert.Equal({"Completed|Blocked drain", "Not Started|Fix tap"}, Cells(v.DGV_Jobs))
+                          v.Btn_Save.PerformClick()
+                      End Sub, 1)
+        Assert.Equal("Flat 1|Roof leak;Flat 2|Blocked drain;Flat 2|Fix tap", Db.Scalar("SELECT group_concat(n, ';') FROM (SELECT Apartment_Name || '|' || Job_Summary AS n FROM Maintenance INNER JOIN Apartment ON Apartment_ID = Module_ID ORDER BY n)"))
     End Sub
 
     <Fact>
