@@ -138,12 +138,17 @@ Public NotInheritable Class UI
                 Dim Handler = Handlers.FirstOrDefault(Function(h) h.Key Is Open.GetType())
                 If Handler.Key Is Nothing Then Continue For
                 Handlers.Remove(Handler)
-                Try
-                    Handler.Value.Invoke(Open)
-                Catch ex As Exception
-                    If Failure Is Nothing Then Failure = ex
-                    Open.Close()
-                End Try
+                ' Run the handler from the message loop, not inside this tick: Mono fires no tick
+                ' while one runs, so a dialog that the handler opens would never be driven.
+                Dim Target As Form = Open
+                Target.BeginInvoke(New MethodInvoker(Sub()
+                                                         Try
+                                                             Handler.Value.Invoke(Target)
+                                                         Catch ex As Exception
+                                                             If Failure Is Nothing Then Failure = ex
+                                                             Target.Close()
+                                                         End Try
+                                                     End Sub))
             End If
         Next
     End Sub
