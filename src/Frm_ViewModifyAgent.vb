@@ -163,7 +163,7 @@ Public Class Frm_ViewModifyAgent
             DocumentsDBReader = DocumentsDBCommand.ExecuteReader
 
             While DocumentsDBReader.Read
-                DGV_Document.Rows.Add(DocumentsDBReader.Item("Document_Description"), DocumentsDBReader.Item("Document_Location"), DocumentsDBReader.Item("Document_ID"))
+                DGV_Document.Rows.Add(DocumentsDBReader.Item("Document_Description"), DocumentsDBReader.Item("Document_Location"))
             End While
 
             DocumentsDBReader.Close()
