@@ -270,8 +270,8 @@ Public Class ApartmentTests
     End Sub
 
     ' Rent history of apartment 1: tenant Ada Obi registered through the Tenant menu with a first
-    ' rent for days -200 to -100 (ended), and a renewal running since day -50, put straight
-    ' into the database (rent payment is the tenant form's job).
+    ' rent for days -200 to -100 (ended), and a renewal of 3,000.50 running since day -50, put
+    ' straight into the database (rent payment is the tenant form's job).
     Private Shared Sub RegisterTenantWithRentHistory()
         Dim LaunchPad As Frm_LaunchPad = LogIn()
         UI.When(Of Frm_TenantListing)(Sub(l)
@@ -302,7 +302,7 @@ Public Class ApartmentTests
         Assert.Equal({"Oga LandLord: New tenant 'Ada Obi' Saved", "OgaLandlord: Do you wish to register another tenant?"}, UI.Messages)
         UI.Messages.Clear()
         Assert.Equal("6000|600|300|" & Day(-200) & "|" & Day(-100) & "|1", Db.Scalar("SELECT Rent_Paid || '|' || Agent_Commission || '|' || Legal_Fee || '|' || Tenancy_Start || '|' || Tenancy_End || '|' || Apartment_ID FROM Rent"))
-        Db.Scalar("INSERT INTO Rent (Tenant_ID, Rent_Paid, Agent_Commission, Legal_Fee, Tenancy_Start, Tenancy_End, Apartment_ID) VALUES (1, 3000, 300, 150, '" & Day(-50) & "', '" & Day(130) & "', 1);")
+        Db.Scalar("INSERT INTO Rent (Tenant_ID, Rent_Paid, Agent_Commission, Legal_Fee, Tenancy_Start, Tenancy_End, Apartment_ID) VALUES (1, 3000.5, 300, 150, '" & Day(-50) & "', '" & Day(130) & "', 1);")
     End Sub
 
     <Fact>
@@ -310,9 +310,9 @@ Public Class ApartmentTests
         SeedApartment()
         RegisterTenantWithRentHistory()
         ViewApartment(Sub(v)
-                          Assert.Equal({"12,000.00", "9,000.00", "900.00", "450.00", "300.00", "75.00%"},
+                          Assert.Equal({"12,000.00", "9,000.50", "900.00", "450.00", "300.00", "75.00%"},
                                        {v.Txt_CurrentRent.Text, v.Txt_TotalRentReceived.Text, v.Txt_TotalAgentCommission.Text, v.Txt_TotalLegalFee.Text, v.Txt_ApartmentMaintenanceCost.Text, v.Txt_Occupancy.Text})
-                          Assert.Equal({"Ada Obi|" & Today.AddDays(-50).ToShortDateString() & "|" & Today.AddDays(130).ToShortDateString() & "|3,000.00",
+                          Assert.Equal({"Ada Obi|" & Today.AddDays(-50).ToShortDateString() & "|" & Today.AddDays(130).ToShortDateString() & "|3,000.50",
                                         "Ada Obi|" & Today.AddDays(-200).ToShortDateString() & "|" & Today.AddDays(-100).ToShortDateString() & "|6,000.00"}, Cells(v.DGV_RentalHistory))
                       End Sub)
         Assert.Empty(UI.Messages)
@@ -332,11 +332,11 @@ Public Class ApartmentTests
                           v.Btn_Print.PerformClick()
                       End Sub)
         For Each Line As String In {"PropertyName: Main House", "ApartmentName: Flat 1", "Rent: Current Rent: 12,000.00 (Monthly)", "ManagingAgent: Agent: Acme Agents", "ApartmentStatus: Occupied",
-                                    "TotalRentReceived: Total Rent Received: 9,000.00", "TotalAgentCommission: Total Agent Commission Paid: 900.00", "TotalLegalFee: Total Legal Fees Paid: 450.00",
+                                    "TotalRentReceived: Total Rent Received: 9,000.50", "TotalAgentCommission: Total Agent Commission Paid: 900.00", "TotalLegalFee: Total Legal Fees Paid: 450.00",
                                     "TotalMaintenanceCost: Total Maintenance Cost: 300.00", "OccupancyRate: Apartment Occupancy Rate: 75.00%", "ApartmentFullName: Flat 1: Main House", "[ApartmentAnal]"}
             Assert.Contains(Line & Environment.NewLine, Report)
         Next
-        Assert.Matches("\n1 \| Ada Obi \| 3000[.0]* \| [^|]+ \| [^|]+ \| 2\r?\n1 \| Ada Obi \| 6000[.0]* \| [^|]+ \| [^|]+ \| 1", Report)
+        Assert.Matches("\n1 \| Ada Obi \| 3000\.50* \| [^|]+ \| [^|]+ \| 2\r?\n1 \| Ada Obi \| 6000[.0]* \| [^|]+ \| [^|]+ \| 1", Report)
         Assert.Empty(UI.Messages)
     End Sub
 

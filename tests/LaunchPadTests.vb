@@ -92,16 +92,22 @@ Public Class LaunchPadTests
         Forms.Frm_LaunchPad = Nothing
     End Sub
 
+    ' Besides SeedIssues: Chi has paid again, for the year after (a running tenancy shows the
+    ' Last end paid for), and Femi Ade, a former tenant (Yes/No) of Flat B, is left out.
     <Fact>
     Public Sub DashboardShowsApartmentsTenanciesAndMaintenance()
         SeedIssues()
+        Dim Day As Func(Of Integer, String) = Function(n) Date.Today.AddDays(n).ToString("yyyy-MM-dd HH:mm:ss")
+        Db.Scalar("INSERT INTO Rent (Tenant_ID, Apartment_ID, Tenancy_Start, Tenancy_End) VALUES (2, 3, '" & Day(200) & "', '" & Day(565) & "');" &
+                  "INSERT INTO Tenant (Tenant_ID, Tenant_LastName, Tenant_OtherNames, Apartment_ID, Former_Tenant) VALUES (3, 'Ade', 'Femi', 2, 1);" &
+                  "INSERT INTO Rent (Tenant_ID, Apartment_ID, Tenancy_Start, Tenancy_End) VALUES (3, 2, '" & Day(-900) & "', '" & Day(-800) & "')")
         Dim LaunchPad As Frm_LaunchPad = LogIn()
         Assert.Equal({
             "Vacant | Flat A : Palm Court | Vacant Apartment",
             "Occupied | Flat B : Palm Court | Occupied Apartment",
             "Occupied | Flat C : Palm Court | Occupied Apartment",
             "Expired Tenancy  | Flat B : Palm Court | Ade Bello: Tenancy expired on (or would expire on) " & FormatDateTime(Date.Today.AddDays(-10), DateFormat.ShortDate),
-            "Running Tenancy  | Flat C : Palm Court | Chi Okafor: Tenancy would expire on " & FormatDateTime(Date.Today.AddDays(200), DateFormat.ShortDate),
+            "Running Tenancy  | Flat C : Palm Court | Chi Okafor: Tenancy would expire on " & FormatDateTime(Date.Today.AddDays(565), DateFormat.ShortDate),
             "Roofing maintenance | Palm Court | Outstanding: Fix the roof",
             "Painting maintenance | Palm Court | Completed: Paint the gate",
             "Plumbing maintenance | Flat B : Palm Court | Outstanding: Fix the sink",

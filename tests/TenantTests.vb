@@ -142,15 +142,22 @@ Public Class TenantTests
                   End Sub)
         Assert.Empty(Listed)
 
+        ' Besides John: Ngozi Obi in Flat 2, who paid twice (listed by her latest end, after John's),
+        ' and Emeka Eze with no rent paid, who is not listed.
         Register(Today.AddYears(-2))
-        Dim Colour As Drawing.Color = Nothing
+        Dim Day As Func(Of Integer, String) = Function(n) Today.AddDays(n).ToString("yyyy-MM-dd HH:mm:ss")
+        Db.Scalar("INSERT INTO Apartment (Apartment_ID, Property_ID, Apartment_Name, Apartment_Status) VALUES (2, 1, 'Flat 2', 'Occupied');" &
+                  "INSERT INTO Tenant (Tenant_ID, Tenant_LastName, Tenant_OtherNames, Apartment_ID) VALUES (2, 'Obi', 'Ngozi', 2), (3, 'Eze', 'Emeka', 2);" &
+                  "INSERT INTO Rent (Tenant_ID, Apartment_ID, Tenancy_Start, Tenancy_End) VALUES (2, 2, '" & Day(-800) & "', '" & Day(-400) & "'), (2, 2, '" & Day(-400) & "', '" & Day(200) & "')")
+        Dim Colours As Drawing.Color() = Nothing
         OnListing(Sub(l)
                       Listed = Rows(l.DGV_Tenant)
-                      Colour = l.DGV_Tenant.Rows(0).DefaultCellStyle.ForeColor
+                      Colours = l.DGV_Tenant.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.DefaultCellStyle.ForeColor).ToArray()
                       Assert.True(l.Btn_View.Enabled)
                   End Sub)
-        Assert.Equal({"John Okafor | Flat 1 : Palm Court | " & FormatDateTime(Today.AddYears(-1).AddDays(-1), DateFormat.ShortDate) & " | 1"}, Listed)
-        Assert.Equal(Drawing.Color.Red, Colour)
+        Assert.Equal({"John Okafor | Flat 1 : Palm Court | " & FormatDateTime(Today.AddYears(-1).AddDays(-1), DateFormat.ShortDate) & " | 1",
+                      "Ngozi Obi | Flat 2 : Palm Court | " & FormatDateTime(Today.AddDays(200), DateFormat.ShortDate) & " | 2"}, Listed)
+        Assert.Equal({Drawing.Color.Red, Drawing.Color.Black}, Colours)
     End Sub
 
     <Fact>
