@@ -22,6 +22,15 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
 
         Public ReadOnly Property Shapes As New System.Collections.Generic.List(Of Shape)
 
+        ' The form's auto-scaling moves the menu around the lines, so the lines scale with it.
+        Protected Overrides Sub ScaleControl(ByVal factor As System.Drawing.SizeF, ByVal specified As System.Windows.Forms.BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each Line As LineShape In Shapes.OfType(Of LineShape)()
+                Line.X1 = CInt(Line.X1 * factor.Width) : Line.X2 = CInt(Line.X2 * factor.Width)
+                Line.Y1 = CInt(Line.Y1 * factor.Height) : Line.Y2 = CInt(Line.Y2 * factor.Height)
+            Next
+        End Sub
+
         Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
             MyBase.OnPaint(e)
             For Each Line As LineShape In Shapes.OfType(Of LineShape)()
