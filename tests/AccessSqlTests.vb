@@ -11,12 +11,6 @@ Imports OgaLandlord
 Public Class AccessSqlTests
     Inherits FormTest
 
-    ' Runs Action once the form handler has returned: Mono's Timer does not tick again while its
-    ' Tick runs, so a form opened modally from inside a handler would meet no handler.
-    Private Shared Sub Later(ByVal Owner As Form, ByVal Action As Action)
-        Owner.BeginInvoke(Action)
-    End Sub
-
     ' New Property writes the date as culture text ('03/04/2021' is 3 April in en-GB) and the cost
     ' as the text typed, '1,500.00'; the view reads them back as a Date and a Currency.
     <Fact>
@@ -33,18 +27,18 @@ Public Class AccessSqlTests
                                             n.DTP_AcquisitionDate.Value = New Date(2021, 4, 3)
                                             n.Txt_AcquisitionCost.Text = "1,500.00"
                                             UI.Answer(DialogResult.OK, DialogResult.No)
-                                            Later(n, AddressOf n.Btn_Save.PerformClick)
+                                            n.Btn_Save.PerformClick()
                                         End Sub)
             UI.When(Of Frm_ViewModifyProperty)(Sub(v)
                                                    Shown = v.DTP_AcquisitionDate.Value.ToString("yyyy-MM-dd") & " | " & v.Txt_AcquisitionCost.Text
                                                    v.Btn_Close.PerformClick()
                                                End Sub)
-            UI.When(Of Frm_PropertyListing)(Sub(f) Later(f, Sub()
-                                                                f.Btn_New.PerformClick()
-                                                                f.DGV_Property.CurrentCell = f.DGV_Property.Rows(0).Cells(0)
-                                                                f.Btn_View.PerformClick()
-                                                                f.Btn_Back.PerformClick()
-                                                            End Sub))
+            UI.When(Of Frm_PropertyListing)(Sub(f)
+                                                f.Btn_New.PerformClick()
+                                                f.DGV_Property.CurrentCell = f.DGV_Property.Rows(0).Cells(0)
+                                                f.Btn_View.PerformClick()
+                                                f.Btn_Back.PerformClick()
+                                            End Sub)
             UI.Click(LaunchPad.PicProperty)
             Assert.Equal({"Oga LandLord: 'Palm Court' Saved", "OgaLandlord: Do you wish to register another property?"}, UI.Messages)
             Assert.Equal("2021-04-03 00:00:00 | 1500 | " & Date.Today.ToString("yyyy-MM-dd"), Db.Scalar("SELECT Acquisition_Date || ' | ' || Acquisition_Cost || ' | ' || substr(Last_Updated, 1, 10) FROM Property"))

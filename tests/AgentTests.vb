@@ -257,7 +257,6 @@ Public Class AgentTests
     <Fact>
     Public Sub DocumentsOpenAndAreAddedAndRemovedInEdit()
         Dim ID As Integer = RegisterAgent("Acme Realty")
-        Dim Opened As String = Path.Combine(Db.Folder, "opened.txt")
         OnAgent("Acme Realty", Sub(v)
                                    v.Tab_TenantData.SelectedTab = v.TabPage_Document
                                    v.DGV_Document.CurrentCell = v.DGV_Document.Rows(0).Cells(0)
@@ -270,11 +269,7 @@ Public Class AgentTests
                                    v.DGV_Document.Rows.RemoveAt(0)
                                    v.Btn_Save.PerformClick()
                                End Sub)
-        For i As Integer = 1 To 50
-            If File.Exists(Opened) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal({"/docs/licence.pdf"}, File.ReadAllLines(Opened))
+        Assert.Equal({"/docs/licence.pdf"}, Db.Opened())
         Assert.Equal({"Oga LandLord: Agent 'Acme Realty' updated"}, UI.Messages)
         Assert.Equal("Agreement=/docs/agreement.pdf", Documents(ID))
     End Sub

@@ -261,12 +261,7 @@ Public Class ApartmentTests
                           v.Btn_Save.PerformClick()
                       End Sub)
         Assert.Equal("Lease|/docs/lease.pdf;Inspection|/docs/inspection.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM (SELECT * FROM Document WHERE Module = 'APARTMENT' AND Module_ID = 1 ORDER BY Document_ID)"))
-        Dim Opened As String = IO.Path.Combine(Db.Folder, "opened.txt")
-        For Wait As Integer = 1 To 50
-            If IO.File.Exists(Opened) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal({"/docs/lease.pdf"}, IO.File.ReadAllLines(Opened))
+        Assert.Equal({"/docs/lease.pdf"}, Db.Opened())
     End Sub
 
     ' Rent history of apartment 1: tenant Ada Obi registered through the Tenant menu with a first

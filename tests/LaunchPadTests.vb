@@ -76,16 +76,6 @@ Public Class LaunchPadTests
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Link, {New LinkLabelLinkClickedEventArgs(Nothing)})
     End Sub
 
-    ''' <summary>Waits for the opener (a child process) to have recorded Count names, and returns them.</summary>
-    Private Shared Function Opened(ByVal Count As Integer) As String()
-        Dim Record As String = Path.Combine(Db.Folder, "opened.txt")
-        Dim Deadline As Date = Date.Now.AddSeconds(10)
-        Do While Date.Now < Deadline AndAlso (Not File.Exists(Record) OrElse File.ReadAllLines(Record).Length < Count)
-            Threading.Thread.Sleep(50)
-        Loop
-        Return If(File.Exists(Record), File.ReadAllLines(Record), New String() {})
-    End Function
-
     ''' <summary>Ends the program's forms as a restart would; the next LogIn starts a new launch pad.</summary>
     Private Shared Sub Restart()
         Forms.Frm_SystemAdmin = Nothing
@@ -141,16 +131,15 @@ Public Class LaunchPadTests
 
     <Fact>
     Public Sub RequestKeyContactUsAndUserGuideGoToTheSystemOpener()
-        File.Delete(Path.Combine(Db.Folder, "opened.txt"))
         Dim LaunchPad As Frm_LaunchPad = Forms.Frm_LaunchPad
         LaunchPad.Show()
         LaunchPad.TabLogin.SelectedTab = LaunchPad.TabPage_Activation
         LaunchPad.Btn_RequestActivationKey.PerformClick()
-        Opened(1)
+        Db.Opened(1)
         ClickLink(LaunchPad.LinkLabel_ContactUs)
-        Opened(2)
+        Db.Opened(2)
         ClickLink(LaunchPad.LinkLabel_UserGuide)
-        Assert.Equal({"http://www.vendor.example/buy_oga_landlord.htm", "http://www.vendor.example", "UserGuide_OgaLandLord.pdf"}, Opened(3))
+        Assert.Equal({"http://www.vendor.example/buy_oga_landlord.htm", "http://www.vendor.example", "UserGuide_OgaLandLord.pdf"}, Db.Opened(3))
         Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "UserGuide_OgaLandLord.pdf")))
         Assert.Empty(UI.Messages)
     End Sub

@@ -402,12 +402,7 @@ Public Class PropertyTests
             v.Btn_OpenDocument.PerformClick()
             v.Btn_Close.PerformClick()
         End Sub)
-        Dim Opened As String = Path.Combine(Db.Folder, "opened.txt")
-        For i As Integer = 1 To 50
-            If File.Exists(Opened) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal({"/docs/survey plan.pdf"}, File.ReadAllLines(Opened))
+        Assert.Equal({"/docs/survey plan.pdf"}, Db.Opened())
         Assert.Equal(3, UI.Messages.Count)
     End Sub
 

@@ -283,8 +283,6 @@ Public Class TenantTests
     <Fact>
     Public Sub DocumentsOpenAndAddedOnesAreSaved()
         Register(Start)
-        Dim Opened As String = Path.Combine(Db.Folder, "opened.txt")
-        File.Delete(Opened)
         OnTenant(Sub(v)
                      v.TabControl_TenantData.SelectedTab = v.TabPage_Document
                      v.DGV_Document.CurrentCell = v.DGV_Document.Rows(0).Cells(0)
@@ -297,11 +295,7 @@ Public Class TenantTests
                      v.Btn_Add.PerformClick()
                      v.Btn_Save.PerformClick()
                  End Sub)
-        Dim Waited As Integer = 0
-        While Not File.Exists(Opened) AndAlso Waited < 50
-            Threading.Thread.Sleep(100) : Waited += 1
-        End While
-        Assert.Equal("/docs/lease.pdf", File.ReadAllText(Opened).Trim())
+        Assert.Equal({"/docs/lease.pdf"}, Db.Opened())
         Assert.Equal("Lease|/docs/lease.pdf,ID card|/docs/id.png", Db.Scalar("SELECT group_concat(Document_Description||'|'||Document_Location) FROM (SELECT * FROM Document WHERE Module = 'TENANT' AND Module_ID = 1 ORDER BY Document_ID)"))
     End Sub
 

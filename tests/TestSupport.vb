@@ -58,6 +58,16 @@ Public NotInheritable Class Db
         File.Delete(Path.Combine(Folder, "opened.txt"))
     End Sub
 
+    ''' <summary>Waits for the opener (a child process) to have recorded Count names, and returns them.</summary>
+    Public Shared Function Opened(Optional ByVal Count As Integer = 1) As String()
+        Dim Record As String = Path.Combine(Folder, "opened.txt")
+        Dim Deadline As Date = Date.Now.AddSeconds(10)
+        Do While Date.Now < Deadline AndAlso (Not File.Exists(Record) OrElse File.ReadAllLines(Record).Length < Count)
+            Threading.Thread.Sleep(50)
+        Loop
+        Return If(File.Exists(Record), File.ReadAllLines(Record), New String() {})
+    End Function
+
     ''' <summary>The first column of the first row of a query, read straight from the database file.</summary>
     Public Shared Function Scalar(ByVal Sql As String) As Object
         Using Connection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(Folder, "OgaLandLord.accdb"))
