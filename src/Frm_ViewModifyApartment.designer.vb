@@ -342,13 +342,11 @@ Partial Class Frm_ViewModifyApartment
         '
         Me.Category.HeaderText = "Category"
         Me.Category.Name = "Category"
-        Me.Category.ReadOnly = True
         '
         'Description
         '
         Me.Description.HeaderText = "Description"
         Me.Description.Name = "Description"
-        Me.Description.ReadOnly = True
         Me.Description.Width = 250
         '
         'Condition
@@ -356,7 +354,6 @@ Partial Class Frm_ViewModifyApartment
         Me.Condition.HeaderText = "Condition"
         Me.Condition.Items.AddRange(New Object() {"Good", "Bad"})
         Me.Condition.Name = "Condition"
-        Me.Condition.ReadOnly = True
         Me.Condition.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.Condition.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         Me.Condition.Width = 75
@@ -697,14 +694,12 @@ Partial Class Frm_ViewModifyApartment
         '
         Me.Doc_Description.HeaderText = "Document Description"
         Me.Doc_Description.Name = "Doc_Description"
-        Me.Doc_Description.ReadOnly = True
         Me.Doc_Description.Width = 200
         '
         'Doc_Location
         '
         Me.Doc_Location.HeaderText = "Document Location"
         Me.Doc_Location.Name = "Doc_Location"
-        Me.Doc_Location.ReadOnly = True
         Me.Doc_Location.Width = 200
         '
         'TabPage_Analysis

@@ -577,14 +577,12 @@ Partial Class Frm_ViewModifyProperty
         '
         Me.Doc_Description.HeaderText = "Document Description"
         Me.Doc_Description.Name = "Doc_Description"
-        Me.Doc_Description.ReadOnly = True
         Me.Doc_Description.Width = 200
         '
         'Doc_Location
         '
         Me.Doc_Location.HeaderText = "Document Location"
         Me.Doc_Location.Name = "Doc_Location"
-        Me.Doc_Location.ReadOnly = True
         Me.Doc_Location.Width = 200
         '
         'Document_ID

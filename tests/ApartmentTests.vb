@@ -161,17 +161,24 @@ Public Class ApartmentTests
     End Sub
 
     <Fact>
-    Public Sub InventoryEditedInTheGridIsSaved()
+    Public Sub InventoryAndDocumentsTypedInTheGridsAfterEditAreSaved()
         SeedApartment()
         ViewApartment(Sub(v)
-                          v.Btn_Edit.PerformClick()
                           v.TabControl1.SelectedTab = v.TabPage_Inventory
-                          Assert.True(v.DGV_Inventory.AllowUserToAddRows)
-                          v.DGV_Inventory.Rows(0).Cells(2).Value = "Bad"
-                          v.DGV_Inventory.Rows.Add("Kitchen", "Cooker", "Good")
+                          Assert.False(UI.TypeIn(v.DGV_Inventory, 0, 1, "Double bed"))
+                          v.Btn_Edit.PerformClick()
+                          Assert.True(UI.TypeIn(v.DGV_Inventory, 0, 1, "Double bed"))
+                          Assert.True(UI.TypeIn(v.DGV_Inventory, 0, 2, "Bad"))
+                          ' Typing on the blank new line adds an item.
+                          Assert.True(UI.TypeIn(v.DGV_Inventory, 1, 0, "Kitchen"))
+                          Assert.True(UI.TypeIn(v.DGV_Inventory, 1, 1, "Cooker"))
+                          Assert.True(UI.TypeIn(v.DGV_Inventory, 1, 2, "Good"))
+                          v.TabControl1.SelectedTab = v.TabPage_Document
+                          Assert.True(UI.TypeIn(v.DGV_Document, 0, 0, "Tenancy lease"))
                           v.Btn_Save.PerformClick()
                       End Sub)
-        Assert.Equal("Furniture|Bed|Bad;Kitchen|Cooker|Good", Db.Scalar("SELECT group_concat(Inventory_Category || '|' || Inventory_Description || '|' || Condition, ';') FROM (SELECT * FROM Inventory WHERE Apartment_ID = 1 ORDER BY Inventory_ID)"))
+        Assert.Equal("Furniture|Double bed|Bad;Kitchen|Cooker|Good", Db.Scalar("SELECT group_concat(Inventory_Category || '|' || Inventory_Description || '|' || Condition, ';') FROM (SELECT * FROM Inventory WHERE Apartment_ID = 1 ORDER BY Inventory_ID)"))
+        Assert.Equal("Tenancy lease|/docs/lease.pdf", Db.Scalar("SELECT Document_Description || '|' || Document_Location FROM Document"))
     End Sub
 
     <Fact>

@@ -383,18 +383,20 @@ Public Class PropertyTests
     End Sub
 
     <Fact>
-    Public Sub DocumentsAreAddedAndOpened()
+    Public Sub DocumentsAreAddedCorrectedInTheGridAndOpened()
         Register("Zeta Court", "Deed", "/docs/deed.pdf")
         View("Zeta Court", Sub(v)
             v.TabControl1.SelectedTab = v.TabPage_Document
+            Assert.False(UI.TypeIn(v.DGV_Document, 0, 0, "Title deed"))
             v.Btn_Edit.PerformClick()
+            Assert.True(UI.TypeIn(v.DGV_Document, 0, 0, "Title deed"))
             v.Txt_DocumentDescription.Text = "Survey"
             v.Txt_DocumentLocation.Text = "/docs/survey plan.pdf"
             v.Btn_Add.PerformClick()
             Assert.Equal(2, v.DGV_Document.Rows.Count)
             v.Btn_Save.PerformClick()
         End Sub)
-        Assert.Equal("Deed|/docs/deed.pdf;Survey|/docs/survey plan.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM Document WHERE Module = 'PROPERTY'"))
+        Assert.Equal("Title deed|/docs/deed.pdf;Survey|/docs/survey plan.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM Document WHERE Module = 'PROPERTY'"))
         View("Zeta Court", Sub(v)
             v.TabControl1.SelectedTab = v.TabPage_Document
             ClickRow(v.DGV_Document, 1)

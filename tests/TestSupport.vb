@@ -124,6 +124,16 @@ Public NotInheritable Class UI
         End If
     End Sub
 
+    ''' <summary>Types Value into a grid cell as a user does; returns False when the cell won't enter edit mode.</summary>
+    Public Shared Function TypeIn(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As Integer, ByVal Value As String) As Boolean
+        Grid.Focus()
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
+        If Not Grid.BeginEdit(True) Then Return False
+        If TypeOf Grid.EditingControl Is ComboBox Then CType(Grid.EditingControl, ComboBox).SelectedItem = Value Else Grid.EditingControl.Text = Value
+        Grid.NotifyCurrentCellDirty(True)
+        Return Grid.EndEdit()
+    End Function
+
     Private Shared Function Named(ByVal Button As Button, ByVal Name As String) As Boolean
         Return Button.Text.Replace("&", "") = Name
     End Function
