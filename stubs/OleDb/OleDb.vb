@@ -44,6 +44,36 @@ Namespace Global.System.Data.OleDb
         Public Sub Close()
             If Sqlite IsNot Nothing Then Sqlite.Close()
             Sqlite = Nothing
+            Pending = Nothing
+        End Sub
+
+        ' The transaction that the connection's commands must name until it is committed or
+        ' rolled back (closing the connection rolls it back).
+        Friend Pending As OleDbTransaction
+
+        Public Function BeginTransaction() As OleDbTransaction
+            Pending = New OleDbTransaction(Me, Sqlite.BeginTransaction())
+            Return Pending
+        End Function
+    End Class
+
+    Public Class OleDbTransaction
+        Private ReadOnly connection As OleDbConnection
+        Private ReadOnly transaction As SqliteTransaction
+
+        Friend Sub New(ByVal connection As OleDbConnection, ByVal transaction As SqliteTransaction)
+            Me.connection = connection
+            Me.transaction = transaction
+        End Sub
+
+        Public Sub Commit()
+            transaction.Commit()
+            connection.Pending = Nothing
+        End Sub
+
+        Public Sub Rollback()
+            If connection.Pending Is Me Then transaction.Rollback()
+            connection.Pending = Nothing
         End Sub
     End Class
 
@@ -78,9 +108,16 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly connection As OleDbConnection
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
+        Private ReadOnly transaction As OleDbTransaction
+
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             commandText = cmdText
             Me.connection = connection
+        End Sub
+
+        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection, ByVal transaction As OleDbTransaction)
+            Me.New(cmdText, connection)
+            Me.transaction = transaction
         End Sub
 
         ' The rows are read at once, so the reader holds nothing open on the connection.
@@ -103,7 +140,9 @@ Namespace Global.System.Data.OleDb
         Public Sub Dispose()
         End Sub
 
+        ' Like OLE DB, a command on a connection with a pending transaction must name it.
         Private Function MakeCommand() As SqliteCommand
+            If connection.Pending IsNot Nothing AndAlso connection.Pending IsNot transaction Then Throw New InvalidOperationException("The command needs the connection's pending transaction.")
             Dim command As New SqliteCommand(AccessSql.Translate(commandText), connection.Sqlite)
             For Each parameter As OleDbParameter In Parameters.Items
                 command.Parameters.Add(New SqliteParameter() With {.Value = AccessSql.ParameterValue(parameter.Value)})
