@@ -105,7 +105,7 @@ Public Class Frm_NewAgent
             OleDBCommand.ExecuteNonQuery()
 
             'Get Newly Saved Agent's ID
-            SQLQuery = "SELECT [Agent_ID] FROM [Agent] where ([Agent_CompanyName]=?);"
+            SQLQuery = "SELECT [Agent_ID] FROM [Agent] where ([Agent_CompanyName]=?) ORDER BY [Agent_ID] DESC;"
             If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
             OleDBCommand = New OleDbCommand(SQLQuery, DataBaseConnector)
             OleDBCommand.Parameters.AddWithValue("@Agent_CompanyName", Txt_AgentCompanyName.Text)
@@ -167,6 +167,7 @@ Public Class Frm_NewAgent
         Catch Ex As Exception
             Windows.Forms.Cursor.Current = Cursors.Default
             MsgBox(Ex.Message)
+            If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
         End Try
     End Sub
 

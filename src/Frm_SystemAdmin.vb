@@ -78,7 +78,7 @@ Public Class Frm_SystemAdmin
 
             If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
             OgaLandLordCommand = New OleDbCommand(Criteria, DataBaseConnector)
-            OgaLandLordCommand.Parameters.AddWithValue("@Parameter_Value", XOREncryption("renlatix", Trim(Txt_NewPassword.Text)))
+            OgaLandLordCommand.Parameters.AddWithValue("@Parameter_Value", XOREncryption("renlatix", Txt_NewPassword.Text))
             OgaLandLordCommand.ExecuteNonQuery()
 
             Cursor.Current = Cursors.Default
@@ -335,7 +335,8 @@ Public Class Frm_SystemAdmin
             Cursor.Current = Cursors.Default
         Catch ex As Exception
             Cursor.Current = Cursors.Default
-            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
+            ' Passed on so Save reports the failure instead of its success message.
+            Throw
         End Try
     End Sub
 

@@ -152,6 +152,7 @@ Public Class Frm_ViewModifyAgent
             Txt_AgentContactPersonPosition.Text = DocumentsDBReader.Item("Agent_ContactPersonPosition")
             Txt_AgentOfficePhone.Text = DocumentsDBReader.Item("Agent_OfficePhone")
             Txt_AgentMobilePhone.Text = DocumentsDBReader.Item("Agent_MobilePhone")
+            DocumentsDBReader.Close()
 
             'Documents
             Sql = "SELECT [Document_ID], [Document_Description],[Document_Location], " & _
@@ -299,8 +300,14 @@ Public Class Frm_ViewModifyAgent
                     While DBReader.Read
                         MsgBox("Sorry agent '" & Trim(Txt_AgentCompanyName.Text) & "' cannot be deleted due to existing rental history.", MsgBoxStyle.Information)
                         DBReader.Close()
+                        Btn_Edit.Enabled = True
+                        Btn_Delete.Enabled = True
+                        Btn_Save.Enabled = False
+                        Cursor.Current = Cursors.Default
+                        DataBaseConnector.Close()
                         Exit Sub
                     End While
+                    DBReader.Close()
 
                     Sql = "DELETE * FROM [Agent] WHERE ([Agent.Agent_ID] =" & iSelectedModuleID & ");"
 
@@ -312,6 +319,7 @@ Public Class Frm_ViewModifyAgent
                     Sql = "DELETE * FROM [Document] WHERE (([MODULE]='AGENT') AND ([Document.Module_ID] =" & iSelectedModuleID & "));"
                     DBCommand = New OleDbCommand(Sql, DataBaseConnector)
                     DBCommand.ExecuteNonQuery()
+                    DataBaseConnector.Close()
 
                     MsgBox("Agent '" & Trim(Txt_AgentCompanyName.Text) & "' and all related documents have been deleted successfully.", MsgBoxStyle.Information)
 
@@ -343,6 +351,7 @@ Public Class Frm_ViewModifyAgent
             Exit Sub
         Catch ex As Exception
             Cursor.Current = Cursors.Default
+            If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
             MsgBox(ex.Message)
             Exit Sub
         End Try

@@ -117,6 +117,16 @@ Public Class AgentTests
     End Sub
 
     <Fact>
+    Public Sub RegisterLinksTheDocumentsToTheNewAgentWhenAnEarlierOneHasTheSameName()
+        Dim First As Integer = RegisterAgent("Acme Realty")
+        RegisterAgent("Acme Realty")
+        Dim Second As Integer = CInt(Db.Scalar("SELECT max(Agent_ID) FROM Agent"))
+        Assert.NotEqual(First, Second)
+        Assert.Equal("Licence=/docs/licence.pdf", Documents(First))
+        Assert.Equal("Licence=/docs/licence.pdf", Documents(Second))
+    End Sub
+
+    <Fact>
     Public Sub RegisterRefusesMissingEntriesAndYesLeavesABlankFormForAnother()
         Dim Left As String = ""
         OnListing(Sub(l)
