@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports System.Text.RegularExpressions
 
 Public Class Frm_NewApartment
 
@@ -49,6 +50,7 @@ Public Class Frm_NewApartment
     End Sub
 
     Private Sub Btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Save.Click
+        Dim Tx As OleDbTransaction = Nothing
         Try
             Cursor.Current = Cursors.WaitCursor
             ' The combos are drop-down lists, so Text stays empty until an item is chosen.
@@ -72,8 +74,10 @@ Public Class Frm_NewApartment
                     Rtx_ApartmentDescription.Focus()
                     Exit Sub
                 Else
-                    Rtx_ApartmentDescription.Text = Replace(Rtx_ApartmentDescription.Text, "'", " ", 1)
-                    If Trim(Rtx_Notes.Text) <> "" Then Rtx_Notes.Text = Replace(Rtx_Notes.Text, "'", " ", 1)
+                    ' The rich text boxes are cleaned in their Rtf, as setting Text would drop the
+                    ' formatting; an RTF escape such as \'e9 keeps its apostrophe.
+                    Rtx_ApartmentDescription.Rtf = Regex.Replace(Rtx_ApartmentDescription.Rtf, "(?<!\\)'", " ")
+                    If Trim(Rtx_Notes.Text) <> "" Then Rtx_Notes.Rtf = Regex.Replace(Rtx_Notes.Rtf, "(?<!\\)'", " ")
                     ' Text with group separators, as left by the LostFocus formatting, still
                     ' passes IsNumeric.
                     If Txt_Rent.Text = "" Or IsNumeric(Txt_Rent.Text) = False Then
@@ -130,7 +134,9 @@ Public Class Frm_NewApartment
                         ' text, so the dates go in as the current culture formats them.
                         Dim Values As String = "(" & _PropertyID & ",?,?,?,?,?," & _AgentID & ",'" & Now & "','Vacant','" & DTP_Rentable.Value & "');"
                         _SQL = "INSERT INTO [Apartment] " & _Fields & " VALUES " & Values
-                        _Command = New OleDbCommand(_SQL, DataBaseConnector)
+                        ' The inserts below run in one transaction, so a failed step saves none of them.
+                        Tx = DataBaseConnector.BeginTransaction()
+                        _Command = New OleDbCommand(_SQL, DataBaseConnector, Tx)
                         _Command.Parameters.AddWithValue("@Apartment_Name", Txt_ApartmentName.Text)
                         'HANDLE NORMAL INSERTION EXCEPT (rtf)
                         Dim _ValueDescription As New OleDbParameter("@Apartment_Description", OleDbType.LongVarWChar, Len(Rtx_ApartmentDescription.Rtf), ParameterDirection.Input, False, Nothing, Nothing, Nothing, DataRowVersion.Current, Rtx_ApartmentDescription.Rtf)
@@ -139,15 +145,14 @@ Public Class Frm_NewApartment
                         _Command.Parameters.Add(_ValueNotes)
                         _Command.Parameters.AddWithValue("@Current_Rent", Txt_Rent.Text)
                         _Command.Parameters.AddWithValue("@Rent_Duration", Cbo_RentDuration.Text)
-                        ' Each insert runs on its own with no transaction around them. If a later
-                        ' step throws, the apartment row is already saved.
                         _Command.ExecuteNonQuery()
                         '~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
                         'FETCH APARTMENT ID
                         '~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
-                        _SQL = "SELECT [Apartment_ID] FROM [Apartment] where [Apartment_Name]=?;"
+                        ' Newest first, so an older apartment of the same name is not taken.
+                        _SQL = "SELECT [Apartment_ID] FROM [Apartment] where [Apartment_Name]=? ORDER BY [Apartment_ID] DESC;"
                         If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-                        _Command = New OleDbCommand(_SQL, DataBaseConnector)
+                        _Command = New OleDbCommand(_SQL, DataBaseConnector, Tx)
                         _Command.Parameters.AddWithValue("@Apartment_Name", Txt_ApartmentName.Text)
                         Dim _RecentAppartment As OleDbDataReader = _Command.ExecuteReader
                         _RecentAppartment.Read()
@@ -166,7 +171,7 @@ Public Class Frm_NewApartment
                             Values = "(?,?," & _ApartmentID & ",'" & Now & "',?);"
                             _SQL = "INSERT INTO [Inventory] " & _Fields & " VALUES " & Values
                             If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-                            _Command = New OleDbCommand(_SQL, DataBaseConnector)
+                            _Command = New OleDbCommand(_SQL, DataBaseConnector, Tx)
                             _Command.Parameters.AddWithValue("@Inventory_Category", Convert.ToString(DGV_Inventory.Rows(R).Cells(0).Value))
                             _Command.Parameters.AddWithValue("@Inventory_Description", Convert.ToString(DGV_Inventory.Rows(R).Cells(1).Value))
                             _Command.Parameters.AddWithValue("@Condition", Convert.ToString(DGV_Inventory.Rows(R).Cells(2).Value))
@@ -182,7 +187,7 @@ Public Class Frm_NewApartment
                             Values = "(?,?,'APARTMENT'," & _ApartmentID & ",'" & Now & "');"
                             _SQL = "INSERT INTO [Document] " & _Fields & " VALUES " & Values
                             If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-                            _Command = New OleDbCommand(_SQL, DataBaseConnector)
+                            _Command = New OleDbCommand(_SQL, DataBaseConnector, Tx)
                             _Command.Parameters.AddWithValue("@Document_Description", Convert.ToString(DGV_Document.Rows(R).Cells(0).Value))
                             _Command.Parameters.AddWithValue("@Document_Location", Convert.ToString(DGV_Document.Rows(R).Cells(1).Value))
                             _Command.ExecuteNonQuery()
@@ -192,9 +197,10 @@ Public Class Frm_NewApartment
                         '~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
                         _SQL = "INSERT INTO [StatusTracker] ([StatusTracker_Apartment_Status],[Apartment_ID], [StatusTracker_Date_Changed] ) VALUES ('Vacant'," & _ApartmentID & ",'" & Now & "')"
                         If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-                        _Command = New OleDbCommand(_SQL, DataBaseConnector)
+                        _Command = New OleDbCommand(_SQL, DataBaseConnector, Tx)
                         _Command.ExecuteNonQuery()
                         _Command.Dispose()
+                        Tx.Commit()
                         DataBaseConnector.Close()
                         Cursor.Current = Cursors.Default
                         ' Shows the message before the fields are cleared, so it still holds the
@@ -222,6 +228,7 @@ Public Class Frm_NewApartment
                 End If
             End If
         Catch ex As Exception
+            If Tx IsNot Nothing Then Tx.Rollback()
             Cursor.Current = Cursors.Default
             MsgBox(ex.Message)
         End Try

@@ -1,4 +1,5 @@
 Option Explicit On
+Imports System.Text.RegularExpressions
 Partial Public Class Frm_ViewModifyApartment
     Inherits System.Windows.Forms.Form
 
@@ -36,9 +37,15 @@ Partial Public Class Frm_ViewModifyApartment
                     While DBCommandReader.Read = True
                         MsgBox("Sorry apartment '" & Trim(Me.Txt_ApartmentName.Text) & _
                                "' cannot be deleted due to it's rental history.", MsgBoxStyle.Information)
+                        Btn_Edit.Enabled = True
+                        Btn_Delete.Enabled = True
+                        Btn_Save.Enabled = False
+                        Cursor.Current = Cursors.Default
                         DBCommandReader.Close()
+                        DataBaseConnector.Close()
                         Exit Sub
                     End While
+                    DBCommandReader.Close()
                     'Delete Related Apartmant
                     strSQL = "DELETE * FROM [Apartment] WHERE ([Apartment.Apartment_ID] =" & iSelectedModuleID & ");"
                     If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
@@ -204,13 +211,15 @@ Partial Public Class Frm_ViewModifyApartment
                 Rtx_ApartmentDescription.Focus()
                 Exit Sub
             Else
-                Rtx_ApartmentDescription.Text = _
-                                  Replace(Rtx_ApartmentDescription.Text, "'", " ")
+                ' The rich text boxes are cleaned in their Rtf, as setting Text would drop the
+                ' formatting; an RTF escape such as \'e9 keeps its apostrophe.
+                Rtx_ApartmentDescription.Rtf = _
+                                  Regex.Replace(Rtx_ApartmentDescription.Rtf, "(?<!\\)'", " ")
             End If
 
             If Trim(Rtx_Notes.Text) <> "" Then
-                Rtx_Notes.Text = _
-                    Replace(Rtx_Notes.Text, "'", " ")
+                Rtx_Notes.Rtf = _
+                    Regex.Replace(Rtx_Notes.Rtf, "(?<!\\)'", " ")
             End If
 
             ' Rent has to be numeric, for example "1500" or "1500.50", because it is written
@@ -445,6 +454,7 @@ Partial Public Class Frm_ViewModifyApartment
 
         Catch ex As Exception
             Cursor.Current = Cursors.Default
+            If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
             MsgBox(ex.Message)
         End Try
 
@@ -472,7 +482,7 @@ Partial Public Class Frm_ViewModifyApartment
 
         Try
 
-            If CBool(Me.DGV_Document.CurrentRow.Index < 0) Then Exit Sub
+            If Me.DGV_Document.CurrentRow Is Nothing OrElse CBool(Me.DGV_Document.CurrentRow.Index < 0) Then Exit Sub
             ' Column 0 is the description and column 1 the location, the same order the save loop
             ' reads.
             Me.Txt_DocumentDescription.Text = CStr(Me.DGV_Document.Rows(Me.DGV_Document.CurrentRow.Index).Cells(0).Value)

@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports System.Text.RegularExpressions
 
 Partial Public Class Frm_ViewModifyApartment
     Inherits System.Windows.Forms.Form
@@ -10,8 +11,8 @@ Partial Public Class Frm_ViewModifyApartment
 
         Try
 
-            ' On an empty grid CurrentRow is Nothing, and the error is shown by the Catch below.
-            If DGV_Jobs.CurrentRow.Index >= 0 Then
+            ' On an empty grid CurrentRow is Nothing, so the next Add/Update adds a new job.
+            If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
                 Cbo_MaintType.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
                 Txt_JobSummary.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
@@ -46,7 +47,7 @@ Partial Public Class Frm_ViewModifyApartment
         ' changed together.
         Try
 
-            If DGV_Jobs.CurrentRow.Index >= 0 Then
+            If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
                 Cbo_MaintType.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
                 Txt_JobSummary.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
@@ -77,7 +78,7 @@ Partial Public Class Frm_ViewModifyApartment
 
         Try
 
-            If DGV_Jobs.CurrentRow.Index >= 0 Then
+            If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
                 Cbo_MaintType.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
                 Txt_JobSummary.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
@@ -112,12 +113,11 @@ Partial Public Class Frm_ViewModifyApartment
             ' The update path clears and refills the grid with this flag set, so clearing the rows
             ' does not shift the array once for every row.
             If EventByPassFlag = True Then Exit Sub
-            If iSelectedRow = -1 Then Exit Sub
 
-            ' This uses iSelectedRow, not e.RowIndex, so the removed row must be the one last
-            ' selected. The later entries move down one place. For example, removing index 1 of
+            ' This uses e.RowIndex, the row removed, whether it was clicked or reached with the
+            ' arrow keys. The later entries move down one place. For example, removing index 1 of
             ' four jobs moves entries 2 and 3 to 1 and 2.
-            For count = iSelectedRow + 1 To UBound(PropertyMaintenance)
+            For count = e.RowIndex + 1 To UBound(PropertyMaintenance)
                 PropertyMaintenance(count - 1) = PropertyMaintenance(count)
             Next
 
@@ -150,7 +150,7 @@ Partial Public Class Frm_ViewModifyApartment
             Cbo_MaintJobStatus.Text = ""
             DTP_JobStart.Value = Today
             DTP_JobEnd.Value = Today
-            ' A value of -1 makes RowsRemoved skip shifting and makes Add/Update append.
+            ' A value of -1 means no job is selected; Add/Update appends.
             iSelectedRow = -1
             NewMainenanceJobFlag = True
             Cursor.Current = Cursors.Default
@@ -200,9 +200,9 @@ Partial Public Class Frm_ViewModifyApartment
                 Rtx_JobDetails.Focus()
                 Exit Sub
             Else
-                ' Setting Text replaces the rich text with plain text, so the details are stored
-                ' without their earlier formatting.
-                Rtx_JobDetails.Text = Replace(Rtx_JobDetails.Text, "'", " ")
+                ' Cleaned in the Rtf, as setting Text would drop the formatting; an RTF escape
+                ' such as \'e9 keeps its apostrophe.
+                Rtx_JobDetails.Rtf = Regex.Replace(Rtx_JobDetails.Rtf, "(?<!\\)'", " ")
             End If
 
             If Trim(Txt_JobExecutor.Text) = "" Then

@@ -14,6 +14,13 @@ Public Class ApartmentTests
         End Using
     End Function
 
+    ' Puts Text in the box in bold, as a user formats it.
+    Private Shared Sub TypeBold(ByVal Box As RichTextBox, ByVal Text As String)
+        Box.Text = Text
+        Box.SelectAll()
+        Box.SelectionFont = New Drawing.Font(Box.Font, Drawing.FontStyle.Bold)
+    End Sub
+
     Private Shared Function Day(ByVal Offset As Integer) As String
         Return Today.AddDays(Offset).ToString("yyyy-MM-dd HH:mm:ss")
     End Function
@@ -68,7 +75,7 @@ Public Class ApartmentTests
                               UI.When(Of Frm_NewApartment)(Sub(n)
                                                                n.Cbo_Property.SelectedItem = "Main House"
                                                                n.Txt_ApartmentName.Text = "Flat 1"
-                                                               n.Rtx_ApartmentDescription.Text = "Two bedrooms"
+                                                               TypeBold(n.Rtx_ApartmentDescription, "Two bedrooms, owner's store")
                                                                n.Rtx_Notes.Text = "Top floor"
                                                                n.Txt_Rent.Text = "1,500.00"
                                                                n.Cbo_RentDuration.SelectedItem = "Monthly"
@@ -94,9 +101,37 @@ Public Class ApartmentTests
         Assert.Equal({"Oga LandLord: 'Flat 1: Main House' Saved", "OgaLandlord: Do you wish to register another apartment?"}, UI.Messages)
         Assert.Equal({"Vacant|Flat 1|Main House"}, Listed)
         Assert.Equal(1500D, CDec(Db.Scalar("SELECT Current_Rent FROM Apartment WHERE Apartment_Name = 'Flat 1'")))
+        ' The description keeps its bold; the apostrophe becomes a space.
+        Assert.Matches("\\b Two bedrooms, owner s store", CStr(Db.Scalar("SELECT Apartment_Description FROM Apartment")))
         Assert.Equal("Furniture|Bed|Good|1", Db.Scalar("SELECT Inventory_Category || '|' || Inventory_Description || '|' || Condition || '|' || Apartment_ID FROM Inventory"))
         Assert.Equal("Lease|/docs/lease.pdf|APARTMENT|1", Db.Scalar("SELECT Document_Description || '|' || Document_Location || '|' || Module || '|' || Module_ID FROM Document"))
         Assert.Equal("Vacant", Db.Scalar("SELECT StatusTracker_Apartment_Status FROM StatusTracker WHERE Apartment_ID = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub RegisterAttachesItsItemsToTheNewApartmentWhenAnOlderOneHasTheSameName()
+        SeedApartment()
+        Db.Scalar("INSERT INTO Property (Property_Name) VALUES ('Side House');")
+        FromApartmentMenu(Sub(l)
+                              UI.When(Of Frm_NewApartment)(Sub(n)
+                                                               n.Cbo_Property.SelectedItem = "Side House"
+                                                               n.Txt_ApartmentName.Text = "Flat 1"
+                                                               n.Rtx_ApartmentDescription.Text = "Studio"
+                                                               n.Txt_Rent.Text = "900"
+                                                               n.Cbo_RentDuration.SelectedItem = "Monthly"
+                                                               n.Cbo_Agent.SelectedItem = "Acme Agents"
+                                                               n.DGV_Inventory.Rows.Add("Kitchen", "Cooker", "Good")
+                                                               n.TabControl1.SelectedTab = n.TabPage_Document
+                                                               n.Txt_DocumentDescription.Text = "Inspection"
+                                                               n.Txt_DocumentLocation.Text = "/docs/inspection.pdf"
+                                                               n.Btn_Add.PerformClick()
+                                                               UI.Answer(DialogResult.OK, DialogResult.No)
+                                                               n.Btn_Save.PerformClick()
+                                                           End Sub)
+                              l.Btn_New.PerformClick()
+                          End Sub)
+        ' The item, the document and the status row go to the new apartment 2, not to apartment 1.
+        Assert.Equal("2|2|2", Db.Scalar("SELECT (SELECT Apartment_ID FROM Inventory WHERE Inventory_Description = 'Cooker') || '|' || (SELECT Module_ID FROM Document WHERE Document_Description = 'Inspection') || '|' || (SELECT group_concat(Apartment_ID) FROM StatusTracker)"))
     End Sub
 
     <Fact>
@@ -127,7 +162,7 @@ Public Class ApartmentTests
                           v.Btn_Edit.PerformClick()
                           Assert.False(v.Txt_ApartmentName.ReadOnly)
                           v.Txt_ApartmentName.Text = "Flat 1A"
-                          v.Rtx_ApartmentDescription.Text = "Three bedrooms"
+                          TypeBold(v.Rtx_ApartmentDescription, "Three bedrooms, maid's room")
                           v.Txt_Rent.Text = "1,200.00"
                           v.Cbo_RentDuration.SelectedItem = "Yearly"
                           v.Cbo_ApartmentStatus.SelectedItem = "Occupied"
@@ -136,7 +171,7 @@ Public Class ApartmentTests
                       End Sub)
         Assert.Equal({"Oga LandLord: 'Flat 1A: Main House' updated"}, UI.Messages)
         Assert.Equal("Flat 1A|1200|Yearly|Occupied", Db.Scalar("SELECT Apartment_Name || '|' || Current_Rent || '|' || Rent_Duration || '|' || Apartment_Status FROM Apartment"))
-        Assert.Contains("Three bedrooms", CStr(Db.Scalar("SELECT Apartment_Description FROM Apartment")))
+        Assert.Matches("\\b Three bedrooms, maid s room", CStr(Db.Scalar("SELECT Apartment_Description FROM Apartment")))
         Assert.Equal("Occupied", Db.Scalar("SELECT StatusTracker_Apartment_Status FROM StatusTracker WHERE Apartment_ID = 1"))
         ' The apartment's inventory, document and job are written back as they were.
         Assert.Equal("1|1|1", Db.Scalar("SELECT (SELECT Count(*) FROM Inventory) || '|' || (SELECT Count(*) FROM Document) || '|' || (SELECT Count(*) FROM Maintenance WHERE Job_Summary = 'Roof leak' AND Job_Cost = 300)"))
@@ -220,6 +255,38 @@ Public Class ApartmentTests
         Assert.Equal({"Oga LandLord: 'Flat 1: Main House' updated"}, UI.Messages)
         Assert.Equal("Fix tap|Completed|250|Tunde|APARTMENT|1;Paint walls|On Going|100|Tunde|APARTMENT|1",
                      Db.Scalar("SELECT group_concat(Job_Summary || '|' || Job_Status || '|' || Job_Cost || '|' || Job_Executor || '|' || Module || '|' || Module_ID, ';') FROM (SELECT * FROM Maintenance ORDER BY Job_Summary)"))
+    End Sub
+
+    <Fact>
+    Public Sub AJobRemovedAfterAnAddOrReachedWithTheArrowKeysIsTheOneLeftOut()
+        SeedApartment()
+        ViewApartment(Sub(v)
+                          v.Btn_Edit.PerformClick()
+                          v.TabControl1.SelectedTab = v.TabPage_Maintenance
+                          For Each Job As String In {"Paint walls", "Fix tap"}
+                              v.Cbo_MaintType.SelectedItem = "Preventive"
+                              v.Cbo_MaintJobStatus.SelectedItem = "Not Started"
+                              v.Txt_JobSummary.Text = Job
+                              TypeBold(v.Rtx_JobDetails, Job & " in the tenant's flat")
+                              v.Txt_JobExecutor.Text = "Tunde"
+                              v.Txt_JobCost.Text = "100"
+                              v.Btn_AddUpdateJob.PerformClick()
+                          Next
+                          ' Right after the add, the user moves to "Paint walls" with the arrow keys (no click) and deletes it.
+                          v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(1).Cells(1)
+                          v.DGV_Jobs.Rows.RemoveAt(1)
+                          ' Then clicks "Fix tap", moves up to "Roof leak" with the arrow keys and deletes it.
+                          v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(1).Cells(1)
+                          UI.Click(v.DGV_Jobs)
+                          v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(0).Cells(1)
+                          v.DGV_Jobs.Rows.RemoveAt(0)
+                          Assert.Equal({"Not Started|Fix tap"}, Cells(v.DGV_Jobs))
+                          v.Btn_Save.PerformClick()
+                      End Sub)
+        Assert.Equal({"Oga LandLord: 'Flat 1: Main House' updated"}, UI.Messages)
+        Assert.Equal("Fix tap", Db.Scalar("SELECT group_concat(Job_Summary) FROM Maintenance"))
+        ' The details keep their bold.
+        Assert.Matches("\\b Fix tap in the tenant s flat", CStr(Db.Scalar("SELECT Job_Details FROM Maintenance")))
     End Sub
 
     <Fact>
