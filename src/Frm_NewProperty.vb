@@ -36,8 +36,6 @@ Public Class Frm_NewProperty
                 MsgBox("Enter property address!.", vbOKOnly, "Invalid Entry")
                 Rtx_PropertyAddress.Focus()
                 Exit Sub
-            Else
-                Rtx_PropertyAddress.Text = Replace(Rtx_PropertyAddress.Text, "'", " ")
             End If
 
             If Rtx_PropertyDescription.Text = "" Then
@@ -45,8 +43,6 @@ Public Class Frm_NewProperty
                 MsgBox("Enter property description!.", vbOKOnly, "Invalid Entry")
                 Rtx_PropertyDescription.Focus()
                 Exit Sub
-            Else
-                Rtx_PropertyDescription.Text = Replace(Rtx_PropertyDescription.Text, "'", " ")
             End If
 
             If Not IsDate(DTP_AcquisitionDate.Value) Then
@@ -88,8 +84,7 @@ Public Class Frm_NewProperty
             'Create Oledb parameters and add them to command
             SqlCommand.Parameters.AddWithValue("@Property_Name", Txt_PropertyName.Text)
             ' Address and description are stored as RTF markup, not plain text, with the size set
-            ' to the RTF length. The apostrophe replacement above runs first, so the markup
-            ' carries the replaced text.
+            ' to the RTF length.
             Dim paraRtfTxt1 As New OleDb.OleDbParameter("@Property_Address", OleDbType.LongVarWChar, Len(Rtx_PropertyAddress.Rtf), ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Rtx_PropertyAddress.Rtf)
             SqlCommand.Parameters.Add(paraRtfTxt1)
             Dim paraRtfTxt2 As New OleDb.OleDbParameter("@Property_Description", OleDbType.LongVarWChar, Len(Rtx_PropertyDescription.Rtf), ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Rtx_PropertyDescription.Rtf)
@@ -98,7 +93,7 @@ Public Class Frm_NewProperty
             SqlCommand.ExecuteNonQuery()
 
             'Get the Property_ID
-            SqlStmt = "SELECT [Property_ID] FROM [Property] where [Property_Name]=?;"
+            SqlStmt = "SELECT [Property_ID] FROM [Property] where [Property_Name]=? ORDER BY [Property_ID] DESC;"
             If DataBaseConnector.State = ConnectionState.Closed Then
                 DataBaseConnector.Open()
             End If
@@ -108,10 +103,10 @@ Public Class Frm_NewProperty
             Dim reader As OleDbDataReader
             reader = SqlCommand.ExecuteReader
             ' The result of Read is not checked. If no row comes back, the Item access throws and
-            ' the outer Catch shows the message.
+            ' the outer Catch closes the connection and shows the message.
             reader.Read()
-            ' The new ID is looked up by name. If several properties share a name, the first row
-            ' the reader returns is used.
+            ' The new ID is looked up by name, newest first, so where several properties share a
+            ' name the first row read is the one just inserted.
             PropertyID = reader.Item("Property_ID")
             reader.Close()
 
@@ -165,6 +160,7 @@ Public Class Frm_NewProperty
 
         Catch ex As Exception
             Cursor.Current = Cursors.Default
+            If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -204,8 +200,6 @@ Public Class Frm_NewProperty
                 MsgBox("Select or Enter document location!.", vbOKOnly, "Invalid Entry")
                 Txt_DocumentLocation.Focus()
                 Exit Sub
-            Else
-                Txt_DocumentLocation.Text = Replace(Txt_DocumentLocation.Text, "'", " ")
             End If
 
             Cursor.Current = Cursors.WaitCursor

@@ -286,9 +286,15 @@ Public Class Frm_ViewModifyProperty
                     While BDataReader.Read
                         MsgBox("Sorry property '" & Trim(Txt_PropertyName.Text) & "' cannot be deleted as it is linked to apartments.",
                                MsgBoxStyle.Information)
+                        Btn_Edit.Enabled = True
+                        Btn_Delete.Enabled = True
+                        Btn_Save.Enabled = False
+                        Cursor.Current = Cursors.Default
                         BDataReader.Close()
+                        DataBaseConnector.Close()
                         Exit Sub
                     End While
+                    BDataReader.Close()
 
                     Cursor.Current = Cursors.WaitCursor
 
@@ -432,8 +438,6 @@ Public Class Frm_ViewModifyProperty
                 MsgBox("Select or Enter document location!.", MsgBoxStyle.OkOnly, "Invalid Entry")
                 Txt_DocumentLocation.Focus()
                 Exit Sub
-            Else
-                Txt_DocumentLocation.Text = Replace(Txt_DocumentLocation.Text, "'", " ")
             End If
 
             Cursor.Current = Cursors.WaitCursor
@@ -483,10 +487,6 @@ Public Class Frm_ViewModifyProperty
                 MsgBox("Enter property address!.", MsgBoxStyle.OkOnly, "Invalid Entry")
                 Rtx_PropertyAddress.Focus()
                 Exit Sub
-            Else
-                ' Assigning Text replaces the rich content with plain text, so any formatting is
-                ' gone before the Rtf is saved below.
-                Rtx_PropertyAddress.Text = Replace(Rtx_PropertyAddress.Text, "'", " ")
             End If
 
             If Rtx_PropertyDescription.Text = "" Then
@@ -494,8 +494,6 @@ Public Class Frm_ViewModifyProperty
                 MsgBox("Enter property description!.", MsgBoxStyle.OkOnly, "Invalid Entry")
                 Rtx_PropertyDescription.Focus()
                 Exit Sub
-            Else
-                Rtx_PropertyDescription.Text = Replace(Rtx_PropertyDescription.Text, "'", " ")
             End If
 
             If Not IsDate(DTP_AcquisitionDate.Value) Then
@@ -799,7 +797,7 @@ Public Class Frm_ViewModifyProperty
             ' Uses CurrentRow rather than the event's row index, and that index selects the entry
             ' in PropertyMaintenance. Click and CellClick both fire for one click and load the
             ' same job.
-            If DGV_Jobs.CurrentRow.Index >= 0 Then
+            If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 'display selected job
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
 
@@ -827,7 +825,7 @@ Public Class Frm_ViewModifyProperty
     Private Sub DGV_Jobs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV_Jobs.Click
         Try
 
-            If DGV_Jobs.CurrentRow.Index >= 0 Then
+            If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 'display selected job
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
 
@@ -856,7 +854,7 @@ Public Class Frm_ViewModifyProperty
     Private Sub DGV_Jobs_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DGV_Jobs.KeyPress
         Try
 
-            If DGV_Jobs.CurrentRow.Index >= 0 Then
+            If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 'display selected job
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
 
@@ -888,16 +886,13 @@ Public Class Frm_ViewModifyProperty
             'update job object
             If EventByPassFlag = True Then Exit Sub
 
-            ' With no selected row the array is left as it is.
-            If iSelectedRow = -1 Then
-                Exit Sub
-            End If
-
-            For I = iSelectedRow + 1 To UBound(PropertyMaintenance)
-                PropertyMaintenance(I - 1) = PropertyMaintenance(I)
+            ' The removed rows themselves are taken out, so the array follows the grid however the
+            ' rows were selected.
+            For I = e.RowIndex + e.RowCount To UBound(PropertyMaintenance)
+                PropertyMaintenance(I - e.RowCount) = PropertyMaintenance(I)
             Next
 
-            ReDim Preserve PropertyMaintenance(I - 2)
+            ReDim Preserve PropertyMaintenance(I - 1 - e.RowCount)
 
             NewMainenanceJobFlag = True
         Catch Ex As Exception
@@ -1086,8 +1081,8 @@ Public Class Frm_ViewModifyProperty
             ' Break-even in years is the cost not yet recovered divided by yearly rent, plus the
             ' property age. For example, a cost of 5,000,000, rent received of 1,400,000 and
             ' yearly rent of 600,000 give 6, plus the age. CLng rounds half to even, so an age of
-            ' "2.5" adds 2 and "3.5" adds 4.
-            Txt_Breakeven.Text = Format(((Txt_AcquisitionCost.Text - Txt_TotalRentReceived.Text) / Yield) + CLng(Txt_PropertyAge.Text), "standard")
+            ' "2.5" adds 2 and "3.5" adds 4. With no yearly rent it is left blank, as occupancy is.
+            If Yield <> 0 Then Txt_Breakeven.Text = Format(((Txt_AcquisitionCost.Text - Txt_TotalRentReceived.Text) / Yield) + CLng(Txt_PropertyAge.Text), "standard")
 
             'apartments and their rent
             SQL = "SELECT Property.Property_ID, Apartment.Apartment_Name, Apartment.Current_Rent, Apartment.Rent_Duration, Apartment.Apartment_Status"
@@ -1114,6 +1109,7 @@ Public Class Frm_ViewModifyProperty
 
         Catch Ex As Exception
             Cursor.Current = Cursors.Default
+            If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
             MsgBox(Ex.Message)
         End Try
     End Sub

@@ -168,6 +168,31 @@ Public Class PropertyTests
         Assert.Equal(Today.AddMonths(-30), CDate(Db.Scalar("SELECT Acquisition_Date FROM Property")).Date)
         Assert.Contains("1 Marina Road", CStr(Db.Scalar("SELECT Property_Address FROM Property")))
         Assert.Equal("Deed|/docs/deed.pdf;Survey|/docs/survey.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM Document WHERE Module = 'PROPERTY' AND Module_ID = (SELECT Property_ID FROM Property)"))
+        ' a second property of the same name gets its own document, its path as chosen
+        Register("Zeta Court", "Lease", "/docs/O'Brien lease.pdf")
+        Assert.Equal("Lease|/docs/O'Brien lease.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM Document WHERE Module_ID = (SELECT Max(Property_ID) FROM Property)"))
+    End Sub
+
+    <Fact>
+    Public Sub FormattedAddressAndDescriptionAreSavedWithTheirFormatting()
+        OnListing(Sub(l)
+            UI.When(Of Frm_NewProperty)(Sub(f)
+                f.Txt_PropertyName.Text = "Zeta Court"
+                f.Rtx_PropertyAddress.Text = "1 Marina Road"
+                f.Rtx_PropertyDescription.Rtf = "{\rtf1\ansi {\b O'Hara} block}"
+                f.Txt_AcquisitionCost.Text = "5000000"
+                f.Btn_Save.PerformClick()
+            End Sub)
+            UI.Answer(DialogResult.OK, DialogResult.No)
+            l.Btn_New.PerformClick()
+        End Sub)
+        Assert.Contains("\b O'Hara\b0", CStr(Db.Scalar("SELECT Property_Description FROM Property")))
+        View("Zeta Court", Sub(v)
+            v.Btn_Edit.PerformClick()
+            v.Rtx_PropertyAddress.Rtf = "{\rtf1\ansi {\b 9 O'Hara} Street}"
+            v.Btn_Save.PerformClick()
+        End Sub)
+        Assert.Contains("\b 9 O'Hara\b0", CStr(Db.Scalar("SELECT Property_Address FROM Property")))
     End Sub
 
     <Fact>
@@ -321,6 +346,29 @@ Public Class PropertyTests
     End Sub
 
     <Fact>
+    Public Sub JobRowsDeletedByKeyboardAfterAnAddOrTwoAtOnceTakeTheirOwnJobs()
+        Register("Zeta Court")
+        View("Zeta Court", Sub(v)
+            Dim Press As Action(Of String, Keys) = Sub(Method, Key) GetType(DataGridView).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v.DGV_Jobs, {Key})
+            v.Btn_Edit.PerformClick()
+            For Each Summary As String In {"Paint hall", "Fix roof", "Mend gate", "Clean tank", "Cut grass"}
+                AddJob(v, "Preventive", "Not Started", Summary, "1000")
+            Next
+            ' right after the adds the user arrows from the first row to "Fix roof" and deletes it
+            v.DGV_Jobs.CurrentCell = v.DGV_Jobs.Rows(0).Cells(1)
+            Press("ProcessDownKey", Keys.Down)
+            Press("ProcessDeleteKey", Keys.Delete)
+            ' then clicks "Clean tank", takes "Cut grass" in with Shift+Down and deletes both
+            ClickRow(v.DGV_Jobs, 2)
+            Press("ProcessDownKey", Keys.Shift Or Keys.Down)
+            Press("ProcessDeleteKey", Keys.Delete)
+            Assert.Equal({"Paint hall", "Mend gate"}, Texts(v.DGV_Jobs, 1))
+            v.Btn_Save.PerformClick()
+        End Sub)
+        Assert.Equal("Mend gate;Paint hall", Db.Scalar("SELECT group_concat(Job_Summary, ';') FROM (SELECT Job_Summary FROM Maintenance ORDER BY Job_Summary)"))
+    End Sub
+
+    <Fact>
     Public Sub AJobLookedAtOnOnePropertyStaysWithThatProperty()
         Register("Alpha House")
         Register("Zeta Court")
@@ -393,10 +441,13 @@ Public Class PropertyTests
             v.Txt_DocumentDescription.Text = "Survey"
             v.Txt_DocumentLocation.Text = "/docs/survey plan.pdf"
             v.Btn_Add.PerformClick()
-            Assert.Equal(2, v.DGV_Document.Rows.Count)
+            v.Txt_DocumentDescription.Text = "Lease"
+            v.Txt_DocumentLocation.Text = "/docs/O'Brien lease.pdf"
+            v.Btn_Add.PerformClick()
+            Assert.Equal(3, v.DGV_Document.Rows.Count)
             v.Btn_Save.PerformClick()
         End Sub)
-        Assert.Equal("Title deed|/docs/deed.pdf;Survey|/docs/survey plan.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM Document WHERE Module = 'PROPERTY'"))
+        Assert.Equal("Title deed|/docs/deed.pdf;Survey|/docs/survey plan.pdf;Lease|/docs/O'Brien lease.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM Document WHERE Module = 'PROPERTY'"))
         View("Zeta Court", Sub(v)
             v.TabControl1.SelectedTab = v.TabPage_Document
             ClickRow(v.DGV_Document, 1)
