@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Text.RegularExpressions
 
 Public Class Frm_NewApartment
 

@@ -36,6 +36,8 @@ Public Class Frm_NewProperty
                 MsgBox("Enter property address!.", vbOKOnly, "Invalid Entry")
                 Rtx_PropertyAddress.Focus()
                 Exit Sub
+            Else
+                Rtx_PropertyAddress.Rtf = Regex.Replace(Rtx_PropertyAddress.Rtf, "(?<!\\)'", " ")
             End If
 
             If Rtx_PropertyDescription.Text = "" Then
@@ -43,6 +45,8 @@ Public Class Frm_NewProperty
                 MsgBox("Enter property description!.", vbOKOnly, "Invalid Entry")
                 Rtx_PropertyDescription.Focus()
                 Exit Sub
+            Else
+                Rtx_PropertyDescription.Rtf = Regex.Replace(Rtx_PropertyDescription.Rtf, "(?<!\\)'", " ")
             End If
 
             If Not IsDate(DTP_AcquisitionDate.Value) Then
@@ -84,7 +88,8 @@ Public Class Frm_NewProperty
             'Create Oledb parameters and add them to command
             SqlCommand.Parameters.AddWithValue("@Property_Name", Txt_PropertyName.Text)
             ' Address and description are stored as RTF markup, not plain text, with the size set
-            ' to the RTF length.
+            ' to the RTF length. The apostrophe replacement above runs first, so the markup
+            ' carries the replaced text.
             Dim paraRtfTxt1 As New OleDb.OleDbParameter("@Property_Address", OleDbType.LongVarWChar, Len(Rtx_PropertyAddress.Rtf), ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Rtx_PropertyAddress.Rtf)
             SqlCommand.Parameters.Add(paraRtfTxt1)
             Dim paraRtfTxt2 As New OleDb.OleDbParameter("@Property_Description", OleDbType.LongVarWChar, Len(Rtx_PropertyDescription.Rtf), ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Rtx_PropertyDescription.Rtf)

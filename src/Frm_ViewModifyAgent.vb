@@ -386,9 +386,9 @@ Public Class Frm_ViewModifyAgent
                 Exit Sub
             End If
 
-            ' Assigning Text replaces the RichTextBox content with plain text, so any formatting
-            ' in the address is lost before the Rtf is bound below.
-            Rtx_AgentCompanyAddress.Text = Replace(Rtx_AgentCompanyAddress.Text, "'", " ")
+            ' Cleaned in the Rtf, as setting Text would drop the formatting; an RTF escape such as
+            ' \'e9 keeps its apostrophe.
+            Rtx_AgentCompanyAddress.Rtf = Regex.Replace(Rtx_AgentCompanyAddress.Rtf, "(?<!\\)'", " ")
 
             If Trim(Txt_AgentEmail.Text) <> "" Then
                 Txt_AgentEmail.Text = Replace(Txt_AgentEmail.Text, "'", " ")

@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Text.RegularExpressions
 Partial Public Class Frm_ViewModifyApartment
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Text.RegularExpressions
 
 Partial Public Class Frm_ViewModifyApartment
     Inherits System.Windows.Forms.Form

@@ -487,6 +487,10 @@ Public Class Frm_ViewModifyProperty
                 MsgBox("Enter property address!.", MsgBoxStyle.OkOnly, "Invalid Entry")
                 Rtx_PropertyAddress.Focus()
                 Exit Sub
+            Else
+                ' Cleaned in the Rtf, as setting Text would drop the formatting; an RTF escape
+                ' such as \'e9 keeps its apostrophe.
+                Rtx_PropertyAddress.Rtf = Regex.Replace(Rtx_PropertyAddress.Rtf, "(?<!\\)'", " ")
             End If
 
             If Rtx_PropertyDescription.Text = "" Then
@@ -494,6 +498,8 @@ Public Class Frm_ViewModifyProperty
                 MsgBox("Enter property description!.", MsgBoxStyle.OkOnly, "Invalid Entry")
                 Rtx_PropertyDescription.Focus()
                 Exit Sub
+            Else
+                Rtx_PropertyDescription.Rtf = Regex.Replace(Rtx_PropertyDescription.Rtf, "(?<!\\)'", " ")
             End If
 
             If Not IsDate(DTP_AcquisitionDate.Value) Then
@@ -667,7 +673,7 @@ Public Class Frm_ViewModifyProperty
                 Rtx_JobDetails.Focus()
                 Exit Sub
             Else
-                Rtx_JobDetails.Text = Replace(Rtx_JobDetails.Text, "'", " ")
+                Rtx_JobDetails.Rtf = Regex.Replace(Rtx_JobDetails.Rtf, "(?<!\\)'", " ")
             End If
 
             If Trim(Txt_JobExecutor.Text) = "" Then

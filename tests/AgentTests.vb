@@ -92,7 +92,7 @@ Public Class AgentTests
                       ViewEnabled = l.Btn_View.Enabled
                       UI.When(Of Frm_NewAgent)(Sub(n)
                                                    n.Txt_AgentCompanyName.Text = "Ade's Homes"
-                                                   n.Rtx_AgentCompanyAddress.Text = "12 Marina Road"
+                                                   n.Rtx_AgentCompanyAddress.Rtf = "{\rtf1\ansi {\b 12 O'Hara} Road}"
                                                    n.Txt_AgentContactPerson.Text = "Ada Obi"
                                                    n.Txt_AgentOfficePhone.Text = "01-234"
                                                    n.Tab_TenantData.SelectedTab = n.TabPage_Document
@@ -112,7 +112,7 @@ Public Class AgentTests
         Assert.Equal({"Ade s Homes"}, Listed)
         Dim ID As Object = Db.Scalar("SELECT Agent_ID FROM Agent WHERE Agent_CompanyName = 'Ade s Homes' AND Agent_ContactPerson = 'Ada Obi' AND Agent_OfficePhone = '01-234' AND Agent_EMail = ''")
         Assert.StartsWith("{\rtf", CStr(Db.Scalar("SELECT Agent_CompanyAddress FROM Agent")))
-        Assert.Contains("12 Marina Road", CStr(Db.Scalar("SELECT Agent_CompanyAddress FROM Agent")))
+        Assert.Contains("\b 12 O Hara\b0", CStr(Db.Scalar("SELECT Agent_CompanyAddress FROM Agent")))
         Assert.Equal("Licence=/docs/licence.pdf,Agreement=/docs/agreement.pdf", Documents(CInt(ID)))
     End Sub
 
@@ -185,7 +185,7 @@ Public Class AgentTests
                       UI.When(Of Frm_ViewModifyAgent)(Sub(v)
                                                           v.Btn_Edit.PerformClick()
                                                           v.Txt_AgentCompanyName.Text = "Acme Realty Ltd"
-                                                          v.Rtx_AgentCompanyAddress.Text = "3 Broad Street"
+                                                          v.Rtx_AgentCompanyAddress.Rtf = "{\rtf1\ansi {\b 3 Ade's} Close}"
                                                           v.Txt_AgentMobilePhone.Text = "0805"
                                                           v.Btn_Save.PerformClick()
                                                       End Sub)
@@ -196,7 +196,7 @@ Public Class AgentTests
         Assert.Equal({"Oga LandLord: Agent 'Acme Realty Ltd' updated"}, UI.Messages)
         Assert.Equal({"Acme Realty Ltd"}, Listed)
         Assert.Equal("0805|Ada Obi", Db.Scalar("SELECT Agent_MobilePhone || '|' || Agent_ContactPerson FROM Agent WHERE Agent_CompanyName = 'Acme Realty Ltd' AND Agent_ID = " & ID))
-        Assert.Contains("3 Broad Street", CStr(Db.Scalar("SELECT Agent_CompanyAddress FROM Agent")))
+        Assert.Contains("\b 3 Ade s\b0", CStr(Db.Scalar("SELECT Agent_CompanyAddress FROM Agent")))
         Assert.Equal("Licence=/docs/licence.pdf", Documents(ID))
     End Sub
 

@@ -70,7 +70,7 @@ Public Class PropertyTests
         v.Cbo_MaintType.Text = Type
         v.Cbo_MaintJobStatus.Text = Status
         v.Txt_JobSummary.Text = Summary
-        v.Rtx_JobDetails.Text = Summary & " in full"
+        v.Rtx_JobDetails.Rtf = "{\rtf1\ansi {\b " & Summary & "} in the owner's flat}"
         v.Txt_JobExecutor.Text = "Bayo Works"
         v.Txt_JobExecutorPhone.Text = "0803"
         v.Txt_JobCost.Text = Cost
@@ -186,13 +186,13 @@ Public Class PropertyTests
             UI.Answer(DialogResult.OK, DialogResult.No)
             l.Btn_New.PerformClick()
         End Sub)
-        Assert.Contains("\b O'Hara\b0", CStr(Db.Scalar("SELECT Property_Description FROM Property")))
+        Assert.Contains("\b O Hara\b0", CStr(Db.Scalar("SELECT Property_Description FROM Property")))
         View("Zeta Court", Sub(v)
             v.Btn_Edit.PerformClick()
             v.Rtx_PropertyAddress.Rtf = "{\rtf1\ansi {\b 9 O'Hara} Street}"
             v.Btn_Save.PerformClick()
         End Sub)
-        Assert.Contains("\b 9 O'Hara\b0", CStr(Db.Scalar("SELECT Property_Address FROM Property")))
+        Assert.Contains("\b 9 O Hara\b0", CStr(Db.Scalar("SELECT Property_Address FROM Property")))
     End Sub
 
     <Fact>
@@ -324,7 +324,7 @@ Public Class PropertyTests
             v.TabControl1.SelectedTab = v.TabPage_Maintenance
             ClickRow(v.DGV_Jobs, RowOf("Paint hall"))
             Assert.Equal("Preventive", v.Cbo_MaintType.Text)
-            Assert.Equal("Paint hall in full", v.Rtx_JobDetails.Text.Trim())
+            Assert.Equal("Paint hall in the owner s flat", v.Rtx_JobDetails.Text.Trim())
             Assert.Equal("100,000.00", v.Txt_JobCost.Text)
             v.Cbo_MaintJobStatus.Text = "Completed"
             v.Txt_JobCost.Text = "120000"
@@ -337,6 +337,7 @@ Public Class PropertyTests
             v.Btn_Save.PerformClick()
         End Sub)
         Assert.Equal("Completed|Paint hall|120000|Bayo Works;On Going|Mend gate|40000|Bayo Works", Db.Scalar("SELECT group_concat(Job_Status || '|' || Job_Summary || '|' || Job_Cost || '|' || Job_Executor, ';') FROM (SELECT * FROM Maintenance WHERE Module = 'PROPERTY' ORDER BY Job_Summary DESC)"))
+        Assert.Contains("\b Mend gate\b0", CStr(Db.Scalar("SELECT Job_Details FROM Maintenance WHERE Job_Summary = 'Mend gate'")))
         View("Zeta Court", Sub(v)
             Assert.Equal(2, v.DGV_Jobs.Rows.Count)
             Assert.Equal("160,000.00", v.Txt_PropertyMaintenanceCost.Text)
