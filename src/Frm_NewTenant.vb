@@ -117,6 +117,7 @@ Public Class Frm_NewTenant
     ''' ID. On success the form is reset for another entry.
     ''' </summary>
     Private Sub Btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Save.Click
+        Dim Tx As OleDbTransaction = Nothing
         Try
             Cursor.Current = Cursors.WaitCursor
             Dim str As String
@@ -382,7 +383,8 @@ Public Class Frm_NewTenant
             If DataBaseConnector.State = ConnectionState.Closed Then
                 DataBaseConnector.Open()
             End If
-            DataBaseCommand = New OleDbCommand(str, DataBaseConnector)
+            Tx = DataBaseConnector.BeginTransaction()
+            DataBaseCommand = New OleDbCommand(str, DataBaseConnector, Tx)
 
 
             ' These four parameters carry the Rtf property, not Text, so the address columns hold
@@ -421,22 +423,21 @@ Public Class Frm_NewTenant
             DataBaseCommand.Parameters.Add(GuarantorAddress_Text)
             DataBaseCommand.Parameters.AddWithValue("@Guarantor_Profession", Txt_GuarantorProfession.Text)
 
-            ' Each statement from here on runs and commits on its own. If a later step throws, the
-            ' tenant, rent and document rows already written stay in the database, and the handler
-            ' only shows the message.
+            ' Every statement from here on runs in one transaction, committed at the end. If a later
+            ' step throws, the handler rolls the tenant, rent and document rows back and shows the
+            ' message.
             DataBaseCommand.ExecuteNonQuery()
 
             'get the tenant_id of new tenant
 
-            str = "SELECT [Tenant_ID] FROM [Tenant] where (([Tenant_LastName]=?) AND ([Tenant_OtherNames]=?));"
+            str = "SELECT [Tenant_ID] FROM [Tenant] where (([Tenant_LastName]=?) AND ([Tenant_OtherNames]=?)) ORDER BY [Tenant_ID] DESC;"
             ''test connection to database
             If DataBaseConnector.State = ConnectionState.Closed Then
                 DataBaseConnector.Open()
             End If
-            ' The new tenant is found again by last and other names only. The ID read is that of
-            ' the first matching row returned, so this relies on those names identifying the row
-            ' just inserted.
-            DataBaseCommand = New OleDbCommand(str, DataBaseConnector)
+            ' The new tenant is found again by last and other names only. Newest first, so the ID
+            ' read is that of the row just inserted even when an earlier tenant has the same names.
+            DataBaseCommand = New OleDbCommand(str, DataBaseConnector, Tx)
             DataBaseCommand.Parameters.AddWithValue("@Tenant_LastName", Txt_TenantLastName.Text)
             DataBaseCommand.Parameters.AddWithValue("@Tenant_OtherNames", Txt_TenantOtherNames.Text)
             Dr = DataBaseCommand.ExecuteReader
@@ -463,7 +464,7 @@ Public Class Frm_NewTenant
                 End If
                 ' Apartment_ID comes from the selection at save time. Apartment_Property keeps the
                 ' combo text captured when the row was added.
-                DataBaseCommand = New OleDbCommand(str, DataBaseConnector)
+                DataBaseCommand = New OleDbCommand(str, DataBaseConnector, Tx)
                 ' Concatenating with "" turns an empty cell's Nothing into an empty string, so
                 ' every placeholder still gets a value.
                 DataBaseCommand.Parameters.AddWithValue("@Rent_Paid", "" & DGV_Rent.Rows(Index).Cells(0).Value)
@@ -488,7 +489,7 @@ Public Class Frm_NewTenant
                 If DataBaseConnector.State = ConnectionState.Closed Then
                     DataBaseConnector.Open()
                 End If
-                DataBaseCommand = New OleDbCommand(str, DataBaseConnector)
+                DataBaseCommand = New OleDbCommand(str, DataBaseConnector, Tx)
                 DataBaseCommand.Parameters.AddWithValue("@Document_Description", "" & DGV_Document.Rows(Index).Cells(0).Value)
                 DataBaseCommand.Parameters.AddWithValue("@Document_Location", "" & DGV_Document.Rows(Index).Cells(1).Value)
                 DataBaseCommand.ExecuteNonQuery()
@@ -504,7 +505,7 @@ Public Class Frm_NewTenant
             End If
             ' Marking the apartment Occupied keeps it out of the vacancy query. The StatusTracker
             ' row written next records the same change.
-            DataBaseCommand = New OleDbCommand(str, DataBaseConnector)
+            DataBaseCommand = New OleDbCommand(str, DataBaseConnector, Tx)
             DataBaseCommand.ExecuteNonQuery()
 
 
@@ -514,9 +515,10 @@ Public Class Frm_NewTenant
             If DataBaseConnector.State = ConnectionState.Closed Then
                 DataBaseConnector.Open()
             End If
-            DataBaseCommand = New OleDbCommand(str, DataBaseConnector)
+            DataBaseCommand = New OleDbCommand(str, DataBaseConnector, Tx)
             DataBaseCommand.ExecuteNonQuery()
             DataBaseCommand.Dispose()
+            Tx.Commit()
             DataBaseConnector.Close()
 
             Cursor.Current = Cursors.Default
@@ -597,6 +599,7 @@ Public Class Frm_NewTenant
 
             End While
             Dr.Close()
+            DataBaseConnector.Close()
 
             ' Yes leaves the cleared form open for another tenant. No closes it and sets the
             ' launch pad status text, as Close does.
@@ -611,6 +614,8 @@ Public Class Frm_NewTenant
             End If
 
         Catch ex As Exception
+            If Tx IsNot Nothing Then Tx.Rollback()
+            If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
             Cursor.Current = Cursors.Default
             MsgBox(ex.Message)
         End Try
@@ -756,7 +761,7 @@ Public Class Frm_NewTenant
 
     ''' <summary>
     ''' Adds a document to the grid only; nothing is stored until Save. Both fields are required.
-    ''' Apostrophes in them, including in a path, become spaces.
+    ''' Apostrophes in the description become spaces; the path is kept as given.
     ''' </summary>
     Private Sub Btn_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Add.Click
         Try
@@ -775,8 +780,6 @@ Public Class Frm_NewTenant
                 MsgBox("Select or Enter document location!.", , "Invalid Entry")
                 Txt_DocumentLocation.Focus()
                 Exit Sub
-            Else
-                Txt_DocumentLocation.Text = Replace((Txt_DocumentLocation.Text), "'", " ")
             End If
 
             Cursor.Current = Cursors.WaitCursor

@@ -352,7 +352,6 @@ Partial Public Class Frm_ViewModifyTenant
                 Txt_DocumentLocation.Focus()
                 Exit Sub
             End If
-            Txt_DocumentLocation.Text = Replace(Txt_DocumentLocation.Text, "'", " ")
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
             ' Rows added here have no Document_ID in column 2, which sets them apart from rows
             ' loaded from the database.

@@ -115,9 +115,15 @@ Partial Public Class Frm_ViewModifyTenant
                     Dim SQLDareader As OleDb.OleDbDataReader = SQLCmd.ExecuteReader()
                     While SQLDareader.Read
                         MsgBox("Sorry tenant '" & Trim(Txt_TenantOtherNames.Text) & " " & Trim(Txt_TenantLastName.Text) & "' has rental history and cannot be deleted.", MsgBoxStyle.Information)
+                        Btn_Edit.Enabled = True
+                        Btn_Delete.Enabled = True
+                        Btn_Save.Enabled = False
+                        Cursor.Current = Cursors.Default
                         SQLDareader.Close()
+                        DataBaseConnector.Close()
                         Exit Sub
                     End While
+                    SQLDareader.Close()
 
                     Cursor.Current = Cursors.WaitCursor
 

@@ -5,10 +5,11 @@ Partial Public Class Frm_ViewModifyTenant
     ''' <summary>
     ''' Validates every entry first and returns at the first failure, before anything is written. It
     ''' then runs the tenant UPDATE, rebuilds the rent and document rows, and marks the apartment
-    ''' occupied. Each statement runs on its own with no transaction, so when a later step throws,
-    ''' the earlier writes stay in place and the Catch only shows the message.
+    ''' occupied unless the tenant is a former one. The writes run in one transaction, so when a
+    ''' later step throws, the Catch rolls the earlier writes back and shows the message.
     ''' </summary>
     Private Sub Btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Save.Click
+        Dim Tx As OleDbTransaction = Nothing
         Try
             'Declarations
             Dim CmdToExecute As OleDbCommand
@@ -304,7 +305,8 @@ Partial Public Class Frm_ViewModifyTenant
             ' The tenant ID is taken from iSelectedModuleID, which is set outside this method. If
             ' it matches no tenant, the UPDATE changes zero rows and raises no error.
             If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector)
+            Tx = DataBaseConnector.BeginTransaction()
+            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector, Tx)
             ' These parameters fill the ? marks strictly in order, so this list must follow the
             ' column order of the UPDATE exactly. Apartment_ID, Last_Updated, Former_Tenant and
             ' Tenant_ID are written into the SQL text and take no parameter.
@@ -345,11 +347,11 @@ Partial Public Class Frm_ViewModifyTenant
             CmdToExecute.ExecuteNonQuery()
             'Delete Old Documents
             SQLString = "DELETE * FROM [Document] WHERE (([MODULE]='TENANT') AND ([Document.Module_ID] =" & iSelectedModuleID & "));"
-            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector)
+            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector, Tx)
             CmdToExecute.ExecuteNonQuery()
             'Delete Old Rent Records
             SQLString = "DELETE * FROM [Rent] WHERE ([Tenant_ID] =" & iSelectedModuleID & ");"
-            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector)
+            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector, Tx)
             CmdToExecute.ExecuteNonQuery()
             'Add New Rent Records
             For Rowcount = 0 To DGV_Rent.RowCount - 1 Step 1
@@ -368,7 +370,7 @@ Partial Public Class Frm_ViewModifyTenant
                 SQLString = "INSERT INTO [Rent] " & SourceTable & " VALUES " & FieldValues
                 'Execute Query
                 If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-                CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector)
+                CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector, Tx)
                 ' These are added in the order of the ? marks: rent paid, apartment and property,
                 ' commission, legal fee. That is why cell 6 comes before cells 1 and 2. Prefixing
                 ' "" turns an empty cell into an empty string.
@@ -388,26 +390,28 @@ Partial Public Class Frm_ViewModifyTenant
                 SQLString = "INSERT INTO [Document] " & SourceTable & " VALUES " & FieldValues
                 'Execute Query
                 If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-                CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector)
+                CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector, Tx)
                 CmdToExecute.Parameters.AddWithValue("@Document_Description", "" & DGV_Document.Rows(Rowcount).Cells(0).Value)
                 CmdToExecute.Parameters.AddWithValue("@Document_Location", "" & DGV_Document.Rows(Rowcount).Cells(1).Value)
                 CmdToExecute.ExecuteNonQuery()
             Next
-            'Record status as Occupied in STatus And SAtus Tracker Table
-            SQLString = "UPDATE  [Apartment] SET [Apartment_Status]='Occupied', [Last_Updated]='" & Now() & "' WHERE [Apartment_ID]=" & TenantApartment_ID & ";"
-            If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector)
-            CmdToExecute.ExecuteNonQuery()
-            SQLString = "INSERT INTO [StatusTracker] ([StatusTracker_Apartment_Status],[Apartment_ID], [StatusTracker_Date_Changed] ) VALUES ('Occupied'," & TenantApartment_ID & ",'" & Now() & "')"
-            If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
-            CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector)
-            CmdToExecute.ExecuteNonQuery()
+            'Record status as Occupied in STatus And SAtus Tracker Table, unless the tenant has left
+            If Chk_FormerTenant.Checked = False Then
+                SQLString = "UPDATE  [Apartment] SET [Apartment_Status]='Occupied', [Last_Updated]='" & Now() & "' WHERE [Apartment_ID]=" & TenantApartment_ID & ";"
+                If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
+                CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector, Tx)
+                CmdToExecute.ExecuteNonQuery()
+                SQLString = "INSERT INTO [StatusTracker] ([StatusTracker_Apartment_Status],[Apartment_ID], [StatusTracker_Date_Changed] ) VALUES ('Occupied'," & TenantApartment_ID & ",'" & Now() & "')"
+                If DataBaseConnector.State = ConnectionState.Closed Then DataBaseConnector.Open()
+                CmdToExecute = New OleDbCommand(SQLString, DataBaseConnector, Tx)
+                CmdToExecute.ExecuteNonQuery()
+            End If
 
             'Close Connection
             CmdToExecute.Dispose()
-            ' The connection is closed only on this success path. An exception leaves it in
-            ' whatever state it had, and later code copes because it opens only a Closed
-            ' connection.
+            ' The transaction is committed and the connection closed on this success path. The
+            ' Catch rolls back and closes it on failure.
+            Tx.Commit()
             DataBaseConnector.Close()
 
             'Reset Cursor to default
@@ -469,9 +473,11 @@ Partial Public Class Frm_ViewModifyTenant
             Me.Close()
 
         Catch ex As Exception
+            If Tx IsNot Nothing Then Tx.Rollback()
+            If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
             Cursor.Current = Cursors.Default
-            ' Any failure, including one in a query part-way through, ends up here with only the
-            ' exception text shown. Writes already made are not undone.
+            ' Any failure, including one in a query part-way through, ends up here with the
+            ' exception text shown. Writes already made are rolled back.
             MsgBox(ex.Message)
 
         End Try

@@ -5,7 +5,7 @@ Partial Public Class Frm_ViewModifyTenant
 
  Private Sub DGV_Document_Click(sender As System.Object, e As System.EventArgs) Handles DGV_Document.Click
   Try
-   If DGV_Document.CurrentRow.Index >= 0 Then
+   If DGV_Document.CurrentRow IsNot Nothing AndAlso DGV_Document.CurrentRow.Index >= 0 Then
     Txt_DocumentDescription.Text = DGV_Document.Rows(DGV_Document.CurrentRow.Index).Cells.Item(0).Value
     Txt_DocumentLocation.Text = DGV_Document.Rows(DGV_Document.CurrentRow.Index).Cells.Item(1).Value
    End If
@@ -65,6 +65,7 @@ Partial Public Class Frm_ViewModifyTenant
    DataBaseConnector.Close()
    Cursor.Current = Cursors.Default
   Catch excep As Exception
+   If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
    Cursor.Current = Cursors.Default
    MsgBox(excep.Message)
   End Try

@@ -83,7 +83,7 @@ Public Class LaunchPadTests
     End Sub
 
     ' Besides SeedIssues: Chi has paid again, for the year after (a running tenancy shows the
-    ' Last end paid for), and Femi Ade, a former tenant (Yes/No) of Flat B, is left out.
+    ' latest end paid for), and Femi Ade, a former tenant (Yes/No) of Flat B, is left out.
     <Fact>
     Public Sub DashboardShowsApartmentsTenanciesAndMaintenance()
         SeedIssues()

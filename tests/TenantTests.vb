@@ -190,6 +190,35 @@ Public Class TenantTests
     End Sub
 
     <Fact>
+    Public Sub RegisterTiesRentAndDocumentToTheNewTenantWhenAnEarlierOneHasTheSameNames()
+        Register(Start)
+        ' That John Okafor has left; the flat is let again, to another John Okafor.
+        Db.Scalar("UPDATE Apartment SET Apartment_Status = 'Vacant'")
+        Register(Start)
+        Assert.Equal("1,2|1,2", Db.Scalar("SELECT (SELECT group_concat(Tenant_ID) FROM Rent)||'|'||(SELECT group_concat(Module_ID) FROM Document)"))
+    End Sub
+
+    <Fact>
+    Public Sub RegisterSavesNothingWhenAPaymentTypedInTheGridHasNoDateAndTheRetrySavesOneTenant()
+        Dim AfterFailure As Object = Nothing
+        OnListing(Sub(l)
+                      UI.When(Of Frm_NewTenant)(Sub(f)
+                                                    Fill(f, Start)
+                                                    f.Tab_TenantData.SelectedTab = f.TabPage_Rent
+                                                    Assert.True(UI.TypeIn(f.DGV_Rent, 1, 0, "1300") And UI.TypeIn(f.DGV_Rent, 1, 3, "next week"))
+                                                    f.Btn_Save.PerformClick()
+                                                    AfterFailure = Db.Scalar("SELECT (SELECT count(*) FROM Tenant)||'|'||(SELECT count(*) FROM Rent)||'|'||(SELECT Apartment_Status FROM Apartment)")
+                                                    Assert.True(UI.TypeIn(f.DGV_Rent, 1, 3, Start.ToString()))
+                                                    f.Btn_Save.PerformClick()
+                                                End Sub)
+                      l.Btn_New.PerformClick()
+                  End Sub)
+        Assert.Equal({"OgaLandlord: Conversion from string ""next week"" to type 'Date' is not valid.", "Oga LandLord: New tenant 'John Okafor' Saved", "OgaLandlord: Do you wish to register another tenant?"}, UI.Messages)
+        Assert.Equal("0|0|Vacant", AfterFailure)
+        Assert.Equal("1|1,1|1|Occupied", Db.Scalar("SELECT (SELECT count(*) FROM Tenant)||'|'||(SELECT group_concat(Tenant_ID) FROM Rent)||'|'||(SELECT count(*) FROM Document)||'|'||(SELECT Apartment_Status FROM Apartment)"))
+    End Sub
+
+    <Fact>
     Public Sub ViewShowsTheTenantLocked()
         Register(Start)
         OnTenant(Sub(v)
@@ -229,6 +258,21 @@ Public Class TenantTests
         Assert.Contains("9 Marina", CStr(Db.Scalar("SELECT Tenant_OfficeAddress FROM Tenant")))
         Assert.Equal("1|1200|" & Ends.ToString("yyyy-MM-dd"), Db.Scalar("SELECT count(*)||'|'||sum(Rent_Paid)||'|'||substr(max(Tenancy_End),1,10) FROM Rent"))
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM Document WHERE Module = 'TENANT'"))
+    End Sub
+
+    <Fact>
+    Public Sub EditSaveThatFailsPartWayKeepsTheTenantRentAndDocumentsAsTheyWere()
+        Register(Start)
+        ' A payment stored without its paid-on date (as the listing test's are) fails to be written back.
+        Db.Scalar("INSERT INTO Rent (Tenant_ID, Apartment_ID, Rent_Paid, Tenancy_Start, Tenancy_End) VALUES (1, 1, 1300, '" & Ends.AddDays(1).ToString("yyyy-MM-dd") & "', '" & Ends.AddYears(1).ToString("yyyy-MM-dd") & "')")
+        OnTenant(Sub(v)
+                     v.Btn_Edit.PerformClick()
+                     v.Txt_TenantPhone.Text = "0809"
+                     v.Btn_Save.PerformClick()
+                     Assert.True(v.Visible)
+                 End Sub)
+        Assert.Equal({"OgaLandlord: Conversion from type 'DBNull' to type 'Date' is not valid."}, UI.Messages)
+        Assert.Equal("0802|2|1", Db.Scalar("SELECT Tenant_Phone||'|'||(SELECT count(*) FROM Rent)||'|'||(SELECT count(*) FROM Document) FROM Tenant"))
     End Sub
 
     <Fact>
@@ -290,13 +334,13 @@ Public Class TenantTests
                      Assert.Equal("/docs/lease.pdf", v.Txt_DocumentLocation.Text)
                      v.Btn_OpenDocument.PerformClick()
                      v.Btn_Edit.PerformClick()
-                     v.Txt_DocumentDescription.Text = "ID card"
-                     v.Txt_DocumentLocation.Text = "/docs/id.png"
+                     v.Txt_DocumentDescription.Text = "Signed lease"
+                     v.Txt_DocumentLocation.Text = "/docs/O'Brien lease.pdf"
                      v.Btn_Add.PerformClick()
                      v.Btn_Save.PerformClick()
                  End Sub)
         Assert.Equal({"/docs/lease.pdf"}, Db.Opened())
-        Assert.Equal("Lease|/docs/lease.pdf,ID card|/docs/id.png", Db.Scalar("SELECT group_concat(Document_Description||'|'||Document_Location) FROM (SELECT * FROM Document WHERE Module = 'TENANT' AND Module_ID = 1 ORDER BY Document_ID)"))
+        Assert.Equal("Lease|/docs/lease.pdf,Signed lease|/docs/O'Brien lease.pdf", Db.Scalar("SELECT group_concat(Document_Description||'|'||Document_Location) FROM (SELECT * FROM Document WHERE Module = 'TENANT' AND Module_ID = 1 ORDER BY Document_ID)"))
     End Sub
 
     <Fact>
