@@ -227,7 +227,7 @@ Public Class Frm_NewApartment
                 End If
             End If
         Catch ex As Exception
-            If Tx IsNot Nothing Then Tx.Rollback()
+            If Tx IsNot Nothing AndAlso Tx.Connection IsNot Nothing Then Tx.Rollback()
             Cursor.Current = Cursors.Default
             MsgBox(ex.Message)
         End Try

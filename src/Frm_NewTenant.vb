@@ -216,7 +216,7 @@ Public Class Frm_NewTenant
                 Rtx_TenantOfficeAddress.Focus()
                 Exit Sub
             Else
-                Rtx_TenantOfficeAddress.Text = Replace((Rtx_TenantOfficeAddress.Text), "'", " ")
+                Rtx_TenantOfficeAddress.Rtf = Regex.Replace(Rtx_TenantOfficeAddress.Rtf, "(?<!\\)'", " ")
             End If
 
             If Trim(Cbo_TenantMaritalStatus.Text) = "" Then
@@ -267,7 +267,7 @@ Public Class Frm_NewTenant
                         Rtx_SpouseAddress.Focus()
                         Exit Sub
                     Else
-                        Rtx_SpouseAddress.Text = Replace((Rtx_SpouseAddress.Text), "'", " ")
+                        Rtx_SpouseAddress.Rtf = Regex.Replace(Rtx_SpouseAddress.Rtf, "(?<!\\)'", " ")
                     End If
                 End If
             End If
@@ -295,7 +295,7 @@ Public Class Frm_NewTenant
             End If
 
             If Not Trim(Rtx_NextofKinAddress.Text) = "" Then
-                Rtx_NextofKinAddress.Text = Replace((Rtx_NextofKinAddress.Text), "'", " ")
+                Rtx_NextofKinAddress.Rtf = Regex.Replace(Rtx_NextofKinAddress.Rtf, "(?<!\\)'", " ")
             End If
 
             If Not Trim(Txt_GuarantorLastName.Text) = "" Then
@@ -315,7 +315,7 @@ Public Class Frm_NewTenant
             End If
 
             If Not Trim(Rtx_GuarantorAddress.Text) = "" Then
-                Rtx_GuarantorAddress.Text = Replace((Rtx_GuarantorAddress.Text), "'", " ")
+                Rtx_GuarantorAddress.Rtf = Regex.Replace(Rtx_GuarantorAddress.Rtf, "(?<!\\)'", " ")
             End If
 
             If Not Trim(Txt_GuarantorProfession.Text) = "" Then
@@ -388,8 +388,7 @@ Public Class Frm_NewTenant
 
 
             ' These four parameters carry the Rtf property, not Text, so the address columns hold
-            ' RTF markup. The earlier Replace calls assigned Text, which rebuilds each box as
-            ' plain text before its Rtf is read here.
+            ' RTF markup. The earlier Replace calls work on the Rtf, so the formatting is kept.
             Dim OfficeAddress_Text As New OleDbParameter("@Tenant_OfficeAddress", OleDbType.LongVarWChar, Len(Rtx_TenantOfficeAddress.Rtf), ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Rtx_TenantOfficeAddress.Rtf)
             Dim SpouseAddress_Text As New OleDbParameter("@Spouse_Address", OleDbType.LongVarWChar, Len(Rtx_SpouseAddress.Rtf), ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Rtx_SpouseAddress.Rtf)
             Dim NextofKinAddress_Text As New OleDbParameter("@NextofKin_Address", OleDbType.LongVarWChar, Len(Rtx_NextofKinAddress.Rtf), ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, Rtx_NextofKinAddress.Rtf)
@@ -614,7 +613,7 @@ Public Class Frm_NewTenant
             End If
 
         Catch ex As Exception
-            If Tx IsNot Nothing Then Tx.Rollback()
+            If Tx IsNot Nothing AndAlso Tx.Connection IsNot Nothing Then Tx.Rollback()
             If DataBaseConnector.State = ConnectionState.Open Then DataBaseConnector.Close()
             Cursor.Current = Cursors.Default
             MsgBox(ex.Message)

@@ -83,7 +83,7 @@ Public Class TenantTests
         f.Txt_GuarantorLastName.Text = "Eze"
         f.Txt_GuarantorOtherNames.Text = "Paul"
         f.Txt_GuarantorPhone.Text = "0804"
-        f.Rtx_GuarantorAddress.Text = "7 Allen Avenue"
+        f.Rtx_GuarantorAddress.Rtf = "{\rtf1\ansi {\b 7 O'Hara} Avenue}"
         f.Txt_GuarantorProfession.Text = "Banker"
         f.DTP_TenancyStart.Value = Start
         f.Cbo_ApartmentProperty.SelectedItem = "Flat 1 : Palm Court"
@@ -182,7 +182,7 @@ Public Class TenantTests
         Assert.Equal(0, VacantAfter)
         Assert.Equal({"John Okafor | Flat 1 : Palm Court | " & FormatDateTime(Ends, DateFormat.ShortDate) & " | 1"}, Listed)
         Assert.Equal("Okafor|John|Male|40|Married|Mary|0803|Okafor|Mary|Wife|Eze|Paul|0804|Banker|1", Db.Scalar("SELECT Tenant_LastName||'|'||Tenant_OtherNames||'|'||Tenant_Sex||'|'||Tenant_Age||'|'||Tenant_MaritalStatus||'|'||Spouse_OtherNames||'|'||Spouse_Phone||'|'||NextofKin_LastName||'|'||NextofKin_OtherNames||'|'||NextofKin_Relationship||'|'||Guarantor_LastName||'|'||Guarantor_OtherNames||'|'||Guarantor_Phone||'|'||Guarantor_Profession||'|'||Apartment_ID FROM Tenant"))
-        Assert.Contains("7 Allen Avenue", CStr(Db.Scalar("SELECT Guarantor_Address FROM Tenant")))
+        Assert.Contains("\b 7 O Hara\b0", CStr(Db.Scalar("SELECT Guarantor_Address FROM Tenant")))
         Assert.Equal("1|1200|100|50|" & Start.ToString("yyyy-MM-dd") & "|" & Ends.ToString("yyyy-MM-dd") & "|Flat 1 : Palm Court|1", Db.Scalar("SELECT Tenant_ID||'|'||Rent_Paid||'|'||Agent_Commission||'|'||Legal_Fee||'|'||substr(Tenancy_Start,1,10)||'|'||substr(Tenancy_End,1,10)||'|'||Apartment_Property||'|'||Apartment_ID FROM Rent"))
         Assert.Equal("Lease|/docs/lease.pdf|TENANT|1", Db.Scalar("SELECT Document_Description||'|'||Document_Location||'|'||Module||'|'||Module_ID FROM Document"))
         Assert.Equal("Occupied", Db.Scalar("SELECT Apartment_Status FROM Apartment"))
@@ -225,7 +225,7 @@ Public Class TenantTests
                      Assert.Equal("View/Modify Tenant (John Okafor)", LaunchPad.LblStatus.Text)
                      Assert.Equal({"Okafor", "John", "Male", "40", "0802", "john@example.com", "Engineer", "Acme", "5 Marina", "Married"},
                                   {v.Txt_TenantLastName.Text, v.Txt_TenantOtherNames.Text, v.Cbo_TenantSex.Text, v.Txt_TenantAge.Text, v.Txt_TenantPhone.Text, v.Txt_TenantEMail.Text, v.Txt_TenantProfession.Text, v.Txt_TenantOfficeName.Text, v.Rtx_TenantOfficeAddress.Text.Trim(), v.Cbo_TenantMaritalStatus.Text})
-                     Assert.Equal({"Mary", "6 Marina", "Okafor", "Wife", "6 Marina", "Eze", "7 Allen Avenue", "Banker"},
+                     Assert.Equal({"Mary", "6 Marina", "Okafor", "Wife", "6 Marina", "Eze", "7 O Hara Avenue", "Banker"},
                                   {v.Txt_SpouseOtherNames.Text, v.Rtx_SpouseAddress.Text.Trim(), v.Txt_NextofKinLastName.Text, v.Txt_NextofKinRelationship.Text, v.Rtx_NextofKinAddress.Text.Trim(), v.Txt_GuarantorLastName.Text, v.Rtx_GuarantorAddress.Text.Trim(), v.Txt_GuarantorProfession.Text})
                      Assert.Equal("Flat 1 : Palm Court", v.Cbo_ApartmentProperty.Text)
                      Assert.Equal("1,200.00", v.Txt_CurrentRent.Text)
@@ -248,14 +248,14 @@ Public Class TenantTests
                      Assert.True(v.Txt_SpouseLastName.Enabled)
                      v.Txt_TenantPhone.Text = "0809"
                      v.Txt_TenantProfession.Text = "Architect"
-                     v.Rtx_TenantOfficeAddress.Text = "9 Marina"
+                     v.Rtx_TenantOfficeAddress.Rtf = "{\rtf1\ansi {\b 9 O'Hara} Marina}"
                      v.Chk_FormerTenant.Checked = True
                      v.Btn_Save.PerformClick()
                      Assert.False(v.Visible)
                  End Sub)
         Assert.Equal({"Oga LandLord: Tenant 'John Okafor' updated"}, UI.Messages)
         Assert.Equal("0809|Architect|1|Okafor", Db.Scalar("SELECT Tenant_Phone||'|'||Tenant_Profession||'|'||Former_Tenant||'|'||Spouse_LastName FROM Tenant"))
-        Assert.Contains("9 Marina", CStr(Db.Scalar("SELECT Tenant_OfficeAddress FROM Tenant")))
+        Assert.Contains("\b 9 O Hara\b0", CStr(Db.Scalar("SELECT Tenant_OfficeAddress FROM Tenant")))
         Assert.Equal("1|1200|" & Ends.ToString("yyyy-MM-dd"), Db.Scalar("SELECT count(*)||'|'||sum(Rent_Paid)||'|'||substr(max(Tenancy_End),1,10) FROM Rent"))
         Assert.Equal(1L, Db.Scalar("SELECT count(*) FROM Document WHERE Module = 'TENANT'"))
     End Sub

@@ -58,22 +58,30 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbTransaction
-        Private ReadOnly connection As OleDbConnection
+        Private ReadOnly owner As OleDbConnection
         Private ReadOnly transaction As SqliteTransaction
 
-        Friend Sub New(ByVal connection As OleDbConnection, ByVal transaction As SqliteTransaction)
-            Me.connection = connection
+        Friend Sub New(ByVal owner As OleDbConnection, ByVal transaction As SqliteTransaction)
+            Me.owner = owner
             Me.transaction = transaction
         End Sub
 
+        ' Like OLE DB's, Nothing once the transaction is committed or rolled back.
+        Public ReadOnly Property Connection As OleDbConnection
+            Get
+                If owner.Pending Is Me Then Return owner
+                Return Nothing
+            End Get
+        End Property
+
         Public Sub Commit()
             transaction.Commit()
-            connection.Pending = Nothing
+            owner.Pending = Nothing
         End Sub
 
         Public Sub Rollback()
-            If connection.Pending Is Me Then transaction.Rollback()
-            connection.Pending = Nothing
+            If owner.Pending Is Me Then transaction.Rollback()
+            owner.Pending = Nothing
         End Sub
     End Class
 
