@@ -203,10 +203,6 @@ Public Class Frm_NewAgent
                 MsgBox("Select or Enter document location!.", MsgBoxStyle.OkOnly, "Invalid Entry")
                 Txt_DocumentLocation.Focus()
                 Exit Sub
-            Else
-                ' The location gets the same quote replacement as the other fields before it goes
-                ' into the grid.
-                Txt_DocumentLocation.Text = Replace(Txt_DocumentLocation.Text, "'", " ")
             End If
 
             Windows.Forms.Cursor.Current = Cursors.WaitCursor

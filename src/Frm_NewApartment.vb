@@ -250,7 +250,6 @@ Public Class Frm_NewApartment
                     Txt_DocumentLocation.Focus()
                     Exit Sub
                 Else
-                    Txt_DocumentLocation.Text = Replace(Txt_DocumentLocation.Text, "'", " ", 1)
                     Cursor.Current = Cursors.WaitCursor
                     DGV_Document.Rows.Add(New Object() {Trim(Txt_DocumentDescription.Text), Trim(Txt_DocumentLocation.Text)})
                     Cursor.Current = Cursors.Default

@@ -41,8 +41,6 @@ Public Class Frm_ViewModifyAgent
                 Exit Sub
             End If
 
-            Txt_DocumentLocation.Text = Replace(Txt_DocumentLocation.Text, "'", " ")
-
             Cursor.Current = Cursors.WaitCursor
 
             ' The grid receives only description and location. The row is written to the database

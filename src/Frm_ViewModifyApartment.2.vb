@@ -35,8 +35,6 @@ Partial Public Class Frm_ViewModifyApartment
                 MsgBox("Select or Enter document location!.", MsgBoxStyle.OkOnly, "Invalid Entry")
                 Txt_DocumentLocation.Focus()
                 Exit Sub
-            Else
-                Txt_DocumentLocation.Text = Replace(Txt_DocumentLocation.Text, "'", " ")
             End If
 
             Windows.Forms.Cursor.Current = Cursors.WaitCursor

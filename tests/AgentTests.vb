@@ -100,7 +100,7 @@ Public Class AgentTests
                                                    n.Txt_DocumentLocation.Text = "/docs/licence.pdf"
                                                    n.Btn_Add.PerformClick()
                                                    n.Txt_DocumentDescription.Text = "Agreement"
-                                                   n.Txt_DocumentLocation.Text = "/docs/agreement.pdf"
+                                                   n.Txt_DocumentLocation.Text = "/docs/O'Brien agreement.pdf"
                                                    n.Btn_Add.PerformClick()
                                                    n.Btn_Save.PerformClick()
                                                End Sub)
@@ -113,7 +113,7 @@ Public Class AgentTests
         Dim ID As Object = Db.Scalar("SELECT Agent_ID FROM Agent WHERE Agent_CompanyName = 'Ade s Homes' AND Agent_ContactPerson = 'Ada Obi' AND Agent_OfficePhone = '01-234' AND Agent_EMail = ''")
         Assert.StartsWith("{\rtf", CStr(Db.Scalar("SELECT Agent_CompanyAddress FROM Agent")))
         Assert.Contains("\b 12 O Hara\b0", CStr(Db.Scalar("SELECT Agent_CompanyAddress FROM Agent")))
-        Assert.Equal("Licence=/docs/licence.pdf,Agreement=/docs/agreement.pdf", Documents(CInt(ID)))
+        Assert.Equal("Licence=/docs/licence.pdf,Agreement=/docs/O'Brien agreement.pdf", Documents(CInt(ID)))
     End Sub
 
     <Fact>
@@ -273,7 +273,7 @@ Public Class AgentTests
                                    v.Btn_OpenDocument.PerformClick()
                                    v.Btn_Edit.PerformClick()
                                    v.Txt_DocumentDescription.Text = "Agreement"
-                                   v.Txt_DocumentLocation.Text = "/docs/agreement.pdf"
+                                   v.Txt_DocumentLocation.Text = "/docs/O'Brien agreement.pdf"
                                    v.Btn_Add.PerformClick()
                                    ' The user deletes the licence row (the grid allows it in edit mode).
                                    v.DGV_Document.Rows.RemoveAt(0)
@@ -281,7 +281,7 @@ Public Class AgentTests
                                End Sub)
         Assert.Equal({"/docs/licence.pdf"}, Db.Opened())
         Assert.Equal({"Oga LandLord: Agent 'Acme Realty' updated"}, UI.Messages)
-        Assert.Equal("Agreement=/docs/agreement.pdf", Documents(ID))
+        Assert.Equal("Agreement=/docs/O'Brien agreement.pdf", Documents(ID))
     End Sub
 
     <Fact>

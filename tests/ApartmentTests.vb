@@ -83,7 +83,7 @@ Public Class ApartmentTests
                                                                n.DGV_Inventory.Rows.Add("Furniture", "Bed", "Good")
                                                                n.TabControl1.SelectedTab = n.TabPage_Document
                                                                n.Txt_DocumentDescription.Text = "Lease"
-                                                               n.Txt_DocumentLocation.Text = "/docs/lease.pdf"
+                                                               n.Txt_DocumentLocation.Text = "/docs/O'Brien lease.pdf"
                                                                n.Btn_Add.PerformClick()
                                                                UI.Answer(DialogResult.OK, DialogResult.Yes)
                                                                n.Btn_Save.PerformClick()
@@ -104,7 +104,7 @@ Public Class ApartmentTests
         ' The description keeps its bold; the apostrophe becomes a space.
         Assert.Matches("\\b Two bedrooms, owner s store", CStr(Db.Scalar("SELECT Apartment_Description FROM Apartment")))
         Assert.Equal("Furniture|Bed|Good|1", Db.Scalar("SELECT Inventory_Category || '|' || Inventory_Description || '|' || Condition || '|' || Apartment_ID FROM Inventory"))
-        Assert.Equal("Lease|/docs/lease.pdf|APARTMENT|1", Db.Scalar("SELECT Document_Description || '|' || Document_Location || '|' || Module || '|' || Module_ID FROM Document"))
+        Assert.Equal("Lease|/docs/O'Brien lease.pdf|APARTMENT|1", Db.Scalar("SELECT Document_Description || '|' || Document_Location || '|' || Module || '|' || Module_ID FROM Document"))
         Assert.Equal("Vacant", Db.Scalar("SELECT StatusTracker_Apartment_Status FROM StatusTracker WHERE Apartment_ID = 1"))
     End Sub
 
@@ -329,12 +329,12 @@ Public Class ApartmentTests
                           v.Btn_OpenDocument.PerformClick()
                           v.Btn_Edit.PerformClick()
                           v.Txt_DocumentDescription.Text = "Inspection"
-                          v.Txt_DocumentLocation.Text = "/docs/inspection.pdf"
+                          v.Txt_DocumentLocation.Text = "/docs/O'Brien inspection.pdf"
                           v.Btn_Add.PerformClick()
-                          Assert.Equal({"Lease|/docs/lease.pdf", "Inspection|/docs/inspection.pdf"}, Cells(v.DGV_Document))
+                          Assert.Equal({"Lease|/docs/lease.pdf", "Inspection|/docs/O'Brien inspection.pdf"}, Cells(v.DGV_Document))
                           v.Btn_Save.PerformClick()
                       End Sub)
-        Assert.Equal("Lease|/docs/lease.pdf;Inspection|/docs/inspection.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM (SELECT * FROM Document WHERE Module = 'APARTMENT' AND Module_ID = 1 ORDER BY Document_ID)"))
+        Assert.Equal("Lease|/docs/lease.pdf;Inspection|/docs/O'Brien inspection.pdf", Db.Scalar("SELECT group_concat(Document_Description || '|' || Document_Location, ';') FROM (SELECT * FROM Document WHERE Module = 'APARTMENT' AND Module_ID = 1 ORDER BY Document_ID)"))
         Assert.Equal({"/docs/lease.pdf"}, Db.Opened())
     End Sub
 
