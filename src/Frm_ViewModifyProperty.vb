@@ -624,7 +624,7 @@ Public Class Frm_ViewModifyProperty
     Private Sub DGV_Document_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV_Document.Click
         Try
 
-            If DGV_Document.CurrentRow.Index >= 0 Then
+            If DGV_Document.CurrentRow IsNot Nothing AndAlso DGV_Document.CurrentRow.Index >= 0 Then
                 Txt_DocumentDescription.Text = DGV_Document.Rows(DGV_Document.CurrentRow.Index).Cells(0).Value
                 Txt_DocumentLocation.Text = DGV_Document.Rows(DGV_Document.CurrentRow.Index).Cells(1).Value
             End If
