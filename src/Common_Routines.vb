@@ -143,6 +143,12 @@ Module Common_Routines
   End Try
  End Function
 
+ ' Apostrophes in a rich text box's Rtf become spaces; an RTF escape such as \'e9 keeps its own.
+ ' Working on the Rtf keeps the formatting that setting Text would drop.
+ Public Function ReplaceApostrophesInRtf(ByVal Rtf As String) As String
+  Return Regex.Replace(Rtf, "(?<!\\)'", " ")
+ End Function
+
  Public Function IsStringValid(ByVal StrInput As String, ByVal StrValidCharacters As String) As Boolean
   Dim StrC As Integer
   Try

@@ -39,7 +39,7 @@ Public Class Frm_NewAgent
                 Rtx_AgentCompanyAddress.Focus()
                 Exit Sub
             Else
-                Rtx_AgentCompanyAddress.Rtf = Regex.Replace(Rtx_AgentCompanyAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_AgentCompanyAddress.Rtf = ReplaceApostrophesInRtf(Rtx_AgentCompanyAddress.Rtf)
             End If
             ' Optional fields are only cleaned when not blank; blank ones are saved as they are.
             If Trim(Txt_AgentEmail.Text) <> "" Then

@@ -73,10 +73,8 @@ Public Class Frm_NewApartment
                     Rtx_ApartmentDescription.Focus()
                     Exit Sub
                 Else
-                    ' The rich text boxes are cleaned in their Rtf, as setting Text would drop the
-                    ' formatting; an RTF escape such as \'e9 keeps its apostrophe.
-                    Rtx_ApartmentDescription.Rtf = Regex.Replace(Rtx_ApartmentDescription.Rtf, "(?<!\\)'", " ")
-                    If Trim(Rtx_Notes.Text) <> "" Then Rtx_Notes.Rtf = Regex.Replace(Rtx_Notes.Rtf, "(?<!\\)'", " ")
+                    Rtx_ApartmentDescription.Rtf = ReplaceApostrophesInRtf(Rtx_ApartmentDescription.Rtf)
+                    If Trim(Rtx_Notes.Text) <> "" Then Rtx_Notes.Rtf = ReplaceApostrophesInRtf(Rtx_Notes.Rtf)
                     ' Text with group separators, as left by the LostFocus formatting, still
                     ' passes IsNumeric.
                     If Txt_Rent.Text = "" Or IsNumeric(Txt_Rent.Text) = False Then

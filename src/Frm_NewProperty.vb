@@ -37,7 +37,7 @@ Public Class Frm_NewProperty
                 Rtx_PropertyAddress.Focus()
                 Exit Sub
             Else
-                Rtx_PropertyAddress.Rtf = Regex.Replace(Rtx_PropertyAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_PropertyAddress.Rtf = ReplaceApostrophesInRtf(Rtx_PropertyAddress.Rtf)
             End If
 
             If Rtx_PropertyDescription.Text = "" Then
@@ -46,7 +46,7 @@ Public Class Frm_NewProperty
                 Rtx_PropertyDescription.Focus()
                 Exit Sub
             Else
-                Rtx_PropertyDescription.Rtf = Regex.Replace(Rtx_PropertyDescription.Rtf, "(?<!\\)'", " ")
+                Rtx_PropertyDescription.Rtf = ReplaceApostrophesInRtf(Rtx_PropertyDescription.Rtf)
             End If
 
             If Not IsDate(DTP_AcquisitionDate.Value) Then

@@ -216,7 +216,7 @@ Public Class Frm_NewTenant
                 Rtx_TenantOfficeAddress.Focus()
                 Exit Sub
             Else
-                Rtx_TenantOfficeAddress.Rtf = Regex.Replace(Rtx_TenantOfficeAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_TenantOfficeAddress.Rtf = ReplaceApostrophesInRtf(Rtx_TenantOfficeAddress.Rtf)
             End If
 
             If Trim(Cbo_TenantMaritalStatus.Text) = "" Then
@@ -267,7 +267,7 @@ Public Class Frm_NewTenant
                         Rtx_SpouseAddress.Focus()
                         Exit Sub
                     Else
-                        Rtx_SpouseAddress.Rtf = Regex.Replace(Rtx_SpouseAddress.Rtf, "(?<!\\)'", " ")
+                        Rtx_SpouseAddress.Rtf = ReplaceApostrophesInRtf(Rtx_SpouseAddress.Rtf)
                     End If
                 End If
             End If
@@ -295,7 +295,7 @@ Public Class Frm_NewTenant
             End If
 
             If Not Trim(Rtx_NextofKinAddress.Text) = "" Then
-                Rtx_NextofKinAddress.Rtf = Regex.Replace(Rtx_NextofKinAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_NextofKinAddress.Rtf = ReplaceApostrophesInRtf(Rtx_NextofKinAddress.Rtf)
             End If
 
             If Not Trim(Txt_GuarantorLastName.Text) = "" Then
@@ -315,7 +315,7 @@ Public Class Frm_NewTenant
             End If
 
             If Not Trim(Rtx_GuarantorAddress.Text) = "" Then
-                Rtx_GuarantorAddress.Rtf = Regex.Replace(Rtx_GuarantorAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_GuarantorAddress.Rtf = ReplaceApostrophesInRtf(Rtx_GuarantorAddress.Rtf)
             End If
 
             If Not Trim(Txt_GuarantorProfession.Text) = "" Then

@@ -384,9 +384,7 @@ Public Class Frm_ViewModifyAgent
                 Exit Sub
             End If
 
-            ' Cleaned in the Rtf, as setting Text would drop the formatting; an RTF escape such as
-            ' \'e9 keeps its apostrophe.
-            Rtx_AgentCompanyAddress.Rtf = Regex.Replace(Rtx_AgentCompanyAddress.Rtf, "(?<!\\)'", " ")
+            Rtx_AgentCompanyAddress.Rtf = ReplaceApostrophesInRtf(Rtx_AgentCompanyAddress.Rtf)
 
             If Trim(Txt_AgentEmail.Text) <> "" Then
                 Txt_AgentEmail.Text = Replace(Txt_AgentEmail.Text, "'", " ")

@@ -210,15 +210,13 @@ Partial Public Class Frm_ViewModifyApartment
                 Rtx_ApartmentDescription.Focus()
                 Exit Sub
             Else
-                ' The rich text boxes are cleaned in their Rtf, as setting Text would drop the
-                ' formatting; an RTF escape such as \'e9 keeps its apostrophe.
                 Rtx_ApartmentDescription.Rtf = _
-                                  Regex.Replace(Rtx_ApartmentDescription.Rtf, "(?<!\\)'", " ")
+                                  ReplaceApostrophesInRtf(Rtx_ApartmentDescription.Rtf)
             End If
 
             If Trim(Rtx_Notes.Text) <> "" Then
                 Rtx_Notes.Rtf = _
-                    Regex.Replace(Rtx_Notes.Rtf, "(?<!\\)'", " ")
+                    ReplaceApostrophesInRtf(Rtx_Notes.Rtf)
             End If
 
             ' Rent has to be numeric, for example "1500" or "1500.50", because it is written

@@ -199,9 +199,7 @@ Partial Public Class Frm_ViewModifyApartment
                 Rtx_JobDetails.Focus()
                 Exit Sub
             Else
-                ' Cleaned in the Rtf, as setting Text would drop the formatting; an RTF escape
-                ' such as \'e9 keeps its apostrophe.
-                Rtx_JobDetails.Rtf = Regex.Replace(Rtx_JobDetails.Rtf, "(?<!\\)'", " ")
+                Rtx_JobDetails.Rtf = ReplaceApostrophesInRtf(Rtx_JobDetails.Rtf)
             End If
 
             If Trim(Txt_JobExecutor.Text) = "" Then

@@ -488,9 +488,7 @@ Public Class Frm_ViewModifyProperty
                 Rtx_PropertyAddress.Focus()
                 Exit Sub
             Else
-                ' Cleaned in the Rtf, as setting Text would drop the formatting; an RTF escape
-                ' such as \'e9 keeps its apostrophe.
-                Rtx_PropertyAddress.Rtf = Regex.Replace(Rtx_PropertyAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_PropertyAddress.Rtf = ReplaceApostrophesInRtf(Rtx_PropertyAddress.Rtf)
             End If
 
             If Rtx_PropertyDescription.Text = "" Then
@@ -499,7 +497,7 @@ Public Class Frm_ViewModifyProperty
                 Rtx_PropertyDescription.Focus()
                 Exit Sub
             Else
-                Rtx_PropertyDescription.Rtf = Regex.Replace(Rtx_PropertyDescription.Rtf, "(?<!\\)'", " ")
+                Rtx_PropertyDescription.Rtf = ReplaceApostrophesInRtf(Rtx_PropertyDescription.Rtf)
             End If
 
             If Not IsDate(DTP_AcquisitionDate.Value) Then
@@ -673,7 +671,7 @@ Public Class Frm_ViewModifyProperty
                 Rtx_JobDetails.Focus()
                 Exit Sub
             Else
-                Rtx_JobDetails.Rtf = Regex.Replace(Rtx_JobDetails.Rtf, "(?<!\\)'", " ")
+                Rtx_JobDetails.Rtf = ReplaceApostrophesInRtf(Rtx_JobDetails.Rtf)
             End If
 
             If Trim(Txt_JobExecutor.Text) = "" Then

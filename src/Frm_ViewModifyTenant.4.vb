@@ -114,7 +114,7 @@ Partial Public Class Frm_ViewModifyTenant
                 Exit Sub
             Else
                 'Make Entry SQL Injection Safe
-                Rtx_TenantOfficeAddress.Rtf = Regex.Replace(Rtx_TenantOfficeAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_TenantOfficeAddress.Rtf = ReplaceApostrophesInRtf(Rtx_TenantOfficeAddress.Rtf)
             End If
             'Ensure tenant's marital status has been selected
             If Trim(Cbo_TenantMaritalStatus.Text) = "" Then
@@ -170,7 +170,7 @@ Partial Public Class Frm_ViewModifyTenant
                     Exit Sub
                 Else
                     'Make Entry SQL Injection Safe
-                    Rtx_SpouseAddress.Rtf = Regex.Replace(Rtx_SpouseAddress.Rtf, "(?<!\\)'", " ")
+                    Rtx_SpouseAddress.Rtf = ReplaceApostrophesInRtf(Rtx_SpouseAddress.Rtf)
                 End If
 
             End If
@@ -202,7 +202,7 @@ Partial Public Class Frm_ViewModifyTenant
             'next of kin's current address is optional
             If Trim(Rtx_NextofKinAddress.Text) <> "" Then
                 'Make Entry SQL Injection Safe
-                Rtx_NextofKinAddress.Rtf = Regex.Replace(Rtx_NextofKinAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_NextofKinAddress.Rtf = ReplaceApostrophesInRtf(Rtx_NextofKinAddress.Rtf)
             End If
             'Guarantor's last name is optional
             If Trim(Txt_GuarantorLastName.Text) <> "" Then
@@ -227,7 +227,7 @@ Partial Public Class Frm_ViewModifyTenant
             'Guarantor's address is optional
             If Trim(Rtx_GuarantorAddress.Text) <> "" Then
                 'Make Entry SQL Injection Safe
-                Rtx_GuarantorAddress.Rtf = Regex.Replace(Rtx_GuarantorAddress.Rtf, "(?<!\\)'", " ")
+                Rtx_GuarantorAddress.Rtf = ReplaceApostrophesInRtf(Rtx_GuarantorAddress.Rtf)
             End If
             'Guarantor's profession is optional
             If Trim(Txt_GuarantorProfession.Text) <> "" Then
