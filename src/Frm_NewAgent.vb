@@ -71,7 +71,7 @@ Public Class Frm_NewAgent
             'Save Agent
             Dim SQLQuery As String
             Dim OleDBCommand As OleDbCommand
-            Dim UnitAddressParameter As OleDbParameter
+            Dim CompanyAddressParameter As OleDbParameter
             Dim OleDbReader As OleDbDataReader
 
             Dim FieldString As String
@@ -95,8 +95,8 @@ Public Class Frm_NewAgent
             OleDBCommand.Parameters.AddWithValue("@Agent_CompanyName", Txt_AgentCompanyName.Text)
             ' The address is saved as its RTF markup, not plain text, with the size set to the
             ' length of that markup.
-            UnitAddressParameter = New OleDbParameter("@Agent_CompanyAddress", OleDb.OleDbType.LongVarWChar, Len(Rtx_AgentCompanyAddress.Rtf), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), Nothing, DataRowVersion.Current, Rtx_AgentCompanyAddress.Rtf)
-            OleDBCommand.Parameters.Add(UnitAddressParameter)
+            CompanyAddressParameter = New OleDbParameter("@Agent_CompanyAddress", OleDb.OleDbType.LongVarWChar, Len(Rtx_AgentCompanyAddress.Rtf), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), Nothing, DataRowVersion.Current, Rtx_AgentCompanyAddress.Rtf)
+            OleDBCommand.Parameters.Add(CompanyAddressParameter)
             OleDBCommand.Parameters.AddWithValue("@Agent_EMail", Txt_AgentEmail.Text)
             OleDBCommand.Parameters.AddWithValue("@Agent_ContactPerson", Txt_AgentContactPerson.Text)
             OleDBCommand.Parameters.AddWithValue("@Agent_ContactPersonPosition", Txt_AgentContactPersonPosition.Text)

@@ -300,10 +300,10 @@ Partial Public Class Frm_ViewModifyApartment
 
             ' The size is the full length of the RTF markup, so the whole string is sent and
             ' formatting survives. A 2,000-character RTF string gives a size of 2000.
-            Dim ODBParaCOMPDET As New OleDb.OleDbParameter("@Apartment_Description", OleDb.OleDbType.LongVarWChar, Len(Rtx_ApartmentDescription.Rtf), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), vbNullString, DataRowVersion.Current, Rtx_ApartmentDescription.Rtf)
-            DBCommand1.Parameters.Add(ODBParaCOMPDET)
-            Dim ODBParaCOMPDET2 As New OleDb.OleDbParameter("@Apartment_Notes", OleDb.OleDbType.LongVarWChar, Len(Rtx_Notes.Rtf), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), vbNullString, DataRowVersion.Current, Rtx_Notes.Rtf)
-            DBCommand1.Parameters.Add(ODBParaCOMPDET2)
+            Dim DescriptionParameter As New OleDb.OleDbParameter("@Apartment_Description", OleDb.OleDbType.LongVarWChar, Len(Rtx_ApartmentDescription.Rtf), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), vbNullString, DataRowVersion.Current, Rtx_ApartmentDescription.Rtf)
+            DBCommand1.Parameters.Add(DescriptionParameter)
+            Dim NotesParameter As New OleDb.OleDbParameter("@Apartment_Notes", OleDb.OleDbType.LongVarWChar, Len(Rtx_Notes.Rtf), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), vbNullString, DataRowVersion.Current, Rtx_Notes.Rtf)
+            DBCommand1.Parameters.Add(NotesParameter)
             DBCommand1.Parameters.AddWithValue("@Rent_Duration", Cbo_RentDuration.Text)
             DBCommand1.Parameters.AddWithValue("@Apartment_Status", Cbo_ApartmentStatus.Text)
             DBCommand1.ExecuteNonQuery()
@@ -385,22 +385,22 @@ Partial Public Class Frm_ViewModifyApartment
             DBCommand = New OleDb.OleDbCommand(strSQL, DataBaseConnector)
             DBCommand.ExecuteNonQuery()
 
-            ' Grid row N and PropertyMaintenance(N) are taken to be the same job, so the array
+            ' Grid row N and ApartmentMaintenance(N) are taken to be the same job, so the array
             ' needs at least DGV_Jobs.RowCount entries in grid order; otherwise the index throws
             ' into Catch after the earlier tables are already written.
             For counter As Integer = 0 To DGV_Jobs.RowCount - 1
 
                 sFields = "([Maintenance_Type],[Job_Summary], [Job_Details], [Job_Cost] ,[Job_Start],[Job_End],[Job_Executor],[Job_ExecutorPhone],[Job_Status],[Module],[Module_ID],[Last_Updated])"
                 sValues = "(?,?,?," & _
-                          CStr(PropertyMaintenance(counter).Job_Cost) & _
+                          CStr(ApartmentMaintenance(counter).Job_Cost) & _
                           ",'" & _
-                          CStr(PropertyMaintenance(counter).Job_Start) & _
+                          CStr(ApartmentMaintenance(counter).Job_Start) & _
                           "','" & _
-                          CStr(PropertyMaintenance(counter).Job_End) & _
+                          CStr(ApartmentMaintenance(counter).Job_End) & _
                           "',?,?,?,?," & _
-                          PropertyMaintenance(counter).Module_ID & _
+                          ApartmentMaintenance(counter).Module_ID & _
                           ",'" & _
-                          CStr(PropertyMaintenance(counter).Last_Updated) & _
+                          CStr(ApartmentMaintenance(counter).Last_Updated) & _
                           "');"
 
                 strSQL = "INSERT INTO [Maintenance] " & _
@@ -412,14 +412,14 @@ Partial Public Class Frm_ViewModifyApartment
 
                 ' Nothing becomes an empty string, so that each positional placeholder gets a
                 ' value.
-                DBCommand.Parameters.AddWithValue("@Maintenance_Type", If(PropertyMaintenance(counter).Maintenance_Type, ""))
-                DBCommand.Parameters.AddWithValue("@Job_Summary", If(PropertyMaintenance(counter).Job_Summary, ""))
-                Dim ODBParaCOMPDET4 As New OleDb.OleDbParameter("@Job_Details", OleDb.OleDbType.LongVarWChar, Len(PropertyMaintenance(counter).Job_Details), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), vbNullString, DataRowVersion.Current, PropertyMaintenance(counter).Job_Details)
-                DBCommand.Parameters.Add(ODBParaCOMPDET4)
-                DBCommand.Parameters.AddWithValue("@Job_Executor", If(PropertyMaintenance(counter).Job_Executor, ""))
-                DBCommand.Parameters.AddWithValue("@Job_ExecutorPhone", If(PropertyMaintenance(counter).Job_ExecutorPhone, ""))
-                DBCommand.Parameters.AddWithValue("@Job_Status", If(PropertyMaintenance(counter).Job_Status, ""))
-                DBCommand.Parameters.AddWithValue("@Module", If(PropertyMaintenance(counter).Modulee, ""))
+                DBCommand.Parameters.AddWithValue("@Maintenance_Type", If(ApartmentMaintenance(counter).Maintenance_Type, ""))
+                DBCommand.Parameters.AddWithValue("@Job_Summary", If(ApartmentMaintenance(counter).Job_Summary, ""))
+                Dim JobDetailsParameter As New OleDb.OleDbParameter("@Job_Details", OleDb.OleDbType.LongVarWChar, Len(ApartmentMaintenance(counter).Job_Details), ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), vbNullString, DataRowVersion.Current, ApartmentMaintenance(counter).Job_Details)
+                DBCommand.Parameters.Add(JobDetailsParameter)
+                DBCommand.Parameters.AddWithValue("@Job_Executor", If(ApartmentMaintenance(counter).Job_Executor, ""))
+                DBCommand.Parameters.AddWithValue("@Job_ExecutorPhone", If(ApartmentMaintenance(counter).Job_ExecutorPhone, ""))
+                DBCommand.Parameters.AddWithValue("@Job_Status", If(ApartmentMaintenance(counter).Job_Status, ""))
+                DBCommand.Parameters.AddWithValue("@Module", If(ApartmentMaintenance(counter).Modulee, ""))
 
                 DBCommand.ExecuteNonQuery()
             Next

@@ -13,18 +13,18 @@ Partial Public Class Frm_ViewModifyApartment
             ' On an empty grid CurrentRow is Nothing, so the next Add/Update adds a new job.
             If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
-                Cbo_MaintType.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
-                Txt_JobSummary.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
+                Cbo_MaintType.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
+                Txt_JobSummary.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
                 ' Job_Details holds RTF, so it goes to Rtf and not Text. Setting Rtf to text that
                 ' is not valid RTF raises ArgumentException, which the Catch reports.
-                Rtx_JobDetails.Rtf = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Details
-                Txt_JobCost.Text = Format(PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Cost, "standard")
+                Rtx_JobDetails.Rtf = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Details
+                Txt_JobCost.Text = Format(ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Cost, "standard")
                 ' DateTimePicker.Value throws if the stored date is outside MinDate to MaxDate.
-                DTP_JobStart.Value = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Start
-                DTP_JobEnd.Value = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_End
-                Txt_JobExecutor.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Executor
-                Txt_JobExecutorPhone.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_ExecutorPhone
-                Cbo_MaintJobStatus.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Status
+                DTP_JobStart.Value = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Start
+                DTP_JobEnd.Value = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_End
+                Txt_JobExecutor.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Executor
+                Txt_JobExecutorPhone.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_ExecutorPhone
+                Cbo_MaintJobStatus.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Status
                 NewMainenanceJobFlag = False
             Else
                 NewMainenanceJobFlag = True
@@ -48,15 +48,15 @@ Partial Public Class Frm_ViewModifyApartment
 
             If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
-                Cbo_MaintType.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
-                Txt_JobSummary.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
-                Rtx_JobDetails.Rtf = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Details
-                Txt_JobCost.Text = Format(PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Cost, "standard")
-                DTP_JobStart.Value = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Start
-                DTP_JobEnd.Value = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_End
-                Txt_JobExecutor.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Executor
-                Txt_JobExecutorPhone.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_ExecutorPhone
-                Cbo_MaintJobStatus.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Status
+                Cbo_MaintType.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
+                Txt_JobSummary.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
+                Rtx_JobDetails.Rtf = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Details
+                Txt_JobCost.Text = Format(ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Cost, "standard")
+                DTP_JobStart.Value = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Start
+                DTP_JobEnd.Value = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_End
+                Txt_JobExecutor.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Executor
+                Txt_JobExecutorPhone.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_ExecutorPhone
+                Cbo_MaintJobStatus.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Status
                 NewMainenanceJobFlag = False
             Else
                 NewMainenanceJobFlag = True
@@ -79,15 +79,15 @@ Partial Public Class Frm_ViewModifyApartment
 
             If DGV_Jobs.CurrentRow IsNot Nothing AndAlso DGV_Jobs.CurrentRow.Index >= 0 Then
                 iSelectedRow = DGV_Jobs.CurrentRow.Index
-                Cbo_MaintType.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
-                Txt_JobSummary.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
-                Rtx_JobDetails.Rtf = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Details
-                Txt_JobCost.Text = Format(PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Cost, "standard")
-                DTP_JobStart.Value = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Start
-                DTP_JobEnd.Value = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_End
-                Txt_JobExecutor.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Executor
-                Txt_JobExecutorPhone.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_ExecutorPhone
-                Cbo_MaintJobStatus.Text = PropertyMaintenance(DGV_Jobs.CurrentRow.Index).Job_Status
+                Cbo_MaintType.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Maintenance_Type
+                Txt_JobSummary.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Summary
+                Rtx_JobDetails.Rtf = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Details
+                Txt_JobCost.Text = Format(ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Cost, "standard")
+                DTP_JobStart.Value = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Start
+                DTP_JobEnd.Value = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_End
+                Txt_JobExecutor.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Executor
+                Txt_JobExecutorPhone.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_ExecutorPhone
+                Cbo_MaintJobStatus.Text = ApartmentMaintenance(DGV_Jobs.CurrentRow.Index).Job_Status
                 NewMainenanceJobFlag = False
             Else
                 NewMainenanceJobFlag = True
@@ -116,11 +116,11 @@ Partial Public Class Frm_ViewModifyApartment
             ' This uses e.RowIndex, the row removed, whether it was clicked or reached with the
             ' arrow keys. The later entries move down one place. For example, removing index 1 of
             ' four jobs moves entries 2 and 3 to 1 and 2.
-            For count = e.RowIndex + 1 To UBound(PropertyMaintenance)
-                PropertyMaintenance(count - 1) = PropertyMaintenance(count)
+            For count = e.RowIndex + 1 To UBound(ApartmentMaintenance)
+                ApartmentMaintenance(count - 1) = ApartmentMaintenance(count)
             Next
 
-            ReDim Preserve PropertyMaintenance(count - 2)
+            ReDim Preserve ApartmentMaintenance(count - 2)
 
             ' After a delete, the next Add/Update appends instead of overwriting a row.
             NewMainenanceJobFlag = True
@@ -232,37 +232,37 @@ Partial Public Class Frm_ViewModifyApartment
                 ' two jobs already listed, Rows.Count is 3 and the job is stored at index 2.
                 DGV_Jobs.Rows.Add(Trim(Cbo_MaintJobStatus.Text), Trim(Txt_JobSummary.Text))
                 MaxCount = DGV_Jobs.Rows.Count
-                ReDim Preserve PropertyMaintenance(MaxCount - 1)
-                PropertyMaintenance(MaxCount - 1) = New Job_Class
-                PropertyMaintenance(MaxCount - 1).Maintenance_Type = Cbo_MaintType.Text
-                PropertyMaintenance(MaxCount - 1).Job_Summary = Txt_JobSummary.Text
-                PropertyMaintenance(MaxCount - 1).Job_Details = Rtx_JobDetails.Rtf
-                PropertyMaintenance(MaxCount - 1).Job_Cost = Txt_JobCost.Text
-                PropertyMaintenance(MaxCount - 1).Job_Start = DTP_JobStart.Value
-                PropertyMaintenance(MaxCount - 1).Job_End = DTP_JobEnd.Value
-                PropertyMaintenance(MaxCount - 1).Job_Executor = Txt_JobExecutor.Text
-                PropertyMaintenance(MaxCount - 1).Job_ExecutorPhone = Txt_JobExecutorPhone.Text
-                PropertyMaintenance(MaxCount - 1).Job_Status = Cbo_MaintJobStatus.Text
+                ReDim Preserve ApartmentMaintenance(MaxCount - 1)
+                ApartmentMaintenance(MaxCount - 1) = New Job_Class
+                ApartmentMaintenance(MaxCount - 1).Maintenance_Type = Cbo_MaintType.Text
+                ApartmentMaintenance(MaxCount - 1).Job_Summary = Txt_JobSummary.Text
+                ApartmentMaintenance(MaxCount - 1).Job_Details = Rtx_JobDetails.Rtf
+                ApartmentMaintenance(MaxCount - 1).Job_Cost = Txt_JobCost.Text
+                ApartmentMaintenance(MaxCount - 1).Job_Start = DTP_JobStart.Value
+                ApartmentMaintenance(MaxCount - 1).Job_End = DTP_JobEnd.Value
+                ApartmentMaintenance(MaxCount - 1).Job_Executor = Txt_JobExecutor.Text
+                ApartmentMaintenance(MaxCount - 1).Job_ExecutorPhone = Txt_JobExecutorPhone.Text
+                ApartmentMaintenance(MaxCount - 1).Job_Status = Cbo_MaintJobStatus.Text
                 ' This value must match the Module = 'APARTMENT' filter in the maintenance cost
                 ' query in AnalyzeApartment, or the job's cost is not totalled.
-                PropertyMaintenance(MaxCount - 1).Modulee = "APARTMENT"
-                PropertyMaintenance(MaxCount - 1).Module_ID = iSelectedModuleID
-                PropertyMaintenance(MaxCount - 1).Last_Updated = Now
+                ApartmentMaintenance(MaxCount - 1).Modulee = "APARTMENT"
+                ApartmentMaintenance(MaxCount - 1).Module_ID = iSelectedModuleID
+                ApartmentMaintenance(MaxCount - 1).Last_Updated = Now
             Else
                 'Updating Line item details
-                PropertyMaintenance(iSelectedRow) = New Job_Class
-                PropertyMaintenance(iSelectedRow).Maintenance_Type = Cbo_MaintType.Text
-                PropertyMaintenance(iSelectedRow).Job_Summary = Txt_JobSummary.Text
-                PropertyMaintenance(iSelectedRow).Job_Details = Rtx_JobDetails.Rtf
-                PropertyMaintenance(iSelectedRow).Job_Cost = Txt_JobCost.Text
-                PropertyMaintenance(iSelectedRow).Job_Start = DTP_JobStart.Value
-                PropertyMaintenance(iSelectedRow).Job_End = DTP_JobEnd.Value
-                PropertyMaintenance(iSelectedRow).Job_Executor = Txt_JobExecutor.Text
-                PropertyMaintenance(iSelectedRow).Job_ExecutorPhone = Txt_JobExecutorPhone.Text
-                PropertyMaintenance(iSelectedRow).Job_Status = Cbo_MaintJobStatus.Text
-                PropertyMaintenance(iSelectedRow).Modulee = "APARTMENT"
-                PropertyMaintenance(iSelectedRow).Module_ID = iSelectedModuleID
-                PropertyMaintenance(iSelectedRow).Last_Updated = Now
+                ApartmentMaintenance(iSelectedRow) = New Job_Class
+                ApartmentMaintenance(iSelectedRow).Maintenance_Type = Cbo_MaintType.Text
+                ApartmentMaintenance(iSelectedRow).Job_Summary = Txt_JobSummary.Text
+                ApartmentMaintenance(iSelectedRow).Job_Details = Rtx_JobDetails.Rtf
+                ApartmentMaintenance(iSelectedRow).Job_Cost = Txt_JobCost.Text
+                ApartmentMaintenance(iSelectedRow).Job_Start = DTP_JobStart.Value
+                ApartmentMaintenance(iSelectedRow).Job_End = DTP_JobEnd.Value
+                ApartmentMaintenance(iSelectedRow).Job_Executor = Txt_JobExecutor.Text
+                ApartmentMaintenance(iSelectedRow).Job_ExecutorPhone = Txt_JobExecutorPhone.Text
+                ApartmentMaintenance(iSelectedRow).Job_Status = Cbo_MaintJobStatus.Text
+                ApartmentMaintenance(iSelectedRow).Modulee = "APARTMENT"
+                ApartmentMaintenance(iSelectedRow).Module_ID = iSelectedModuleID
+                ApartmentMaintenance(iSelectedRow).Last_Updated = Now
                 ' This must be reset straight after Clear, or a later delete by the user would not
                 ' update the array.
                 EventByPassFlag = True
@@ -271,8 +271,8 @@ Partial Public Class Frm_ViewModifyApartment
 
                 ' The grid is rebuilt from the array so that row order matches array indices
                 ' again.
-                For Count = 0 To UBound(PropertyMaintenance)
-                    DGV_Jobs.Rows.Add(PropertyMaintenance(Count).Job_Status, PropertyMaintenance(Count).Job_Summary, PropertyMaintenance(Count).Maintenance_ID)
+                For Count = 0 To UBound(ApartmentMaintenance)
+                    DGV_Jobs.Rows.Add(ApartmentMaintenance(Count).Job_Status, ApartmentMaintenance(Count).Job_Summary, ApartmentMaintenance(Count).Maintenance_ID)
                 Next
             End If
 

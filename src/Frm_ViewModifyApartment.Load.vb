@@ -210,40 +210,40 @@ Partial Public Class Frm_ViewModifyApartment
 
             Dim DisplayCommand6 As OleDbCommand = New OleDbCommand(SQLstring, DataBaseConnector)
             DisplayCommandReader = DisplayCommand6.ExecuteReader()
-            Dim PropertyMaintenanceCount As Integer = 0
+            Dim ApartmentMaintenanceCount As Integer = 0
 
             While DisplayCommandReader.Read
                 ' The array always keeps one spare slot while rows are read: before a row is
                 ' stored the upper bound is count + 1, and after the count is bumped it is trimmed
                 ' back to count. Each job is added to DGV_Jobs and to the array in the same pass,
-                ' so grid row i and PropertyMaintenance(i) describe the same job only while both
+                ' so grid row i and ApartmentMaintenance(i) describe the same job only while both
                 ' are filled together in this loop.
-                ReDim Preserve PropertyMaintenance(PropertyMaintenanceCount + 1)
-                PropertyMaintenance(PropertyMaintenanceCount) = New Job_Class()
+                ReDim Preserve ApartmentMaintenance(ApartmentMaintenanceCount + 1)
+                ApartmentMaintenance(ApartmentMaintenanceCount) = New Job_Class()
                 DGV_Jobs.Rows.Add(DisplayCommandReader("Maintenance.Job_Status"), DisplayCommandReader("Maintenance.Job_Summary"), DisplayCommandReader("Maintenance.Maintenance_ID"))
                 'Add content to the new index.
-                PropertyMaintenance(PropertyMaintenanceCount).Maintenance_ID = DisplayCommandReader("Maintenance.Maintenance_ID")
-                PropertyMaintenance(PropertyMaintenanceCount).Maintenance_Type = DisplayCommandReader("Maintenance.Maintenance_Type")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_Summary = DisplayCommandReader("Maintenance.Job_Summary")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_Details = DisplayCommandReader("Maintenance.Job_Details")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_Cost = DisplayCommandReader("Maintenance.Job_Cost")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_Start = DisplayCommandReader("Maintenance.Job_Start")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_End = DisplayCommandReader("Maintenance.Job_End")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_Executor = DisplayCommandReader("Maintenance.Job_Executor")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_ExecutorPhone = DisplayCommandReader("Maintenance.Job_ExecutorPhone")
-                PropertyMaintenance(PropertyMaintenanceCount).Job_Status = DisplayCommandReader("Maintenance.Job_Status")
-                PropertyMaintenance(PropertyMaintenanceCount).Modulee = DisplayCommandReader("Maintenance.Module")
-                PropertyMaintenance(PropertyMaintenanceCount).Module_ID = DisplayCommandReader("Maintenance.Module_ID")
-                PropertyMaintenance(PropertyMaintenanceCount).Last_Updated = DisplayCommandReader("Maintenance.Last_Updated")
-                PropertyMaintenanceCount += 1
-                ReDim Preserve PropertyMaintenance(PropertyMaintenanceCount)
+                ApartmentMaintenance(ApartmentMaintenanceCount).Maintenance_ID = DisplayCommandReader("Maintenance.Maintenance_ID")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Maintenance_Type = DisplayCommandReader("Maintenance.Maintenance_Type")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_Summary = DisplayCommandReader("Maintenance.Job_Summary")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_Details = DisplayCommandReader("Maintenance.Job_Details")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_Cost = DisplayCommandReader("Maintenance.Job_Cost")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_Start = DisplayCommandReader("Maintenance.Job_Start")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_End = DisplayCommandReader("Maintenance.Job_End")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_Executor = DisplayCommandReader("Maintenance.Job_Executor")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_ExecutorPhone = DisplayCommandReader("Maintenance.Job_ExecutorPhone")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Job_Status = DisplayCommandReader("Maintenance.Job_Status")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Modulee = DisplayCommandReader("Maintenance.Module")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Module_ID = DisplayCommandReader("Maintenance.Module_ID")
+                ApartmentMaintenance(ApartmentMaintenanceCount).Last_Updated = DisplayCommandReader("Maintenance.Last_Updated")
+                ApartmentMaintenanceCount += 1
+                ReDim Preserve ApartmentMaintenance(ApartmentMaintenanceCount)
             End While
             'ReDim Final Array for non-empty indexes 
-            If PropertyMaintenanceCount <> 0 Then
+            If ApartmentMaintenanceCount <> 0 Then
                 ' This drops the spare slot, so the upper bound becomes count - 1. For example,
                 ' three jobs leave indexes 0 to 2. With no jobs the array is not touched here and
                 ' keeps whatever it held before this load.
-                ReDim Preserve PropertyMaintenance(PropertyMaintenanceCount - 1)
+                ReDim Preserve ApartmentMaintenance(ApartmentMaintenanceCount - 1)
             End If
             'End of Extract out job history.
 

@@ -49,7 +49,7 @@ Partial Public Class Frm_ViewModifyApartment
     ''' VB array bounds are inclusive, so (9) gives ten slots, indices 0 to 9. All ten start as
     ''' Nothing until a Job_Class is assigned, so read each slot with a null check.
     ''' </summary>
-    Private PropertyMaintenance(9) As Job_Class
+    Private ApartmentMaintenance(9) As Job_Class
     Private EventByPassFlag As Boolean = False
     Private NewMainenanceJobFlag As Boolean = True
 
