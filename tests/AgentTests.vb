@@ -1,7 +1,7 @@
 Imports System.IO
 Imports OgaLandlord
 
-' Agent jobs (issue 11), each started from the launch pad's Agent menu as a user starts it.
+' Agent jobs, each started from the launch pad's Agent menu as a user starts it.
 Public Class AgentTests
     Inherits FormTest
 
@@ -27,8 +27,7 @@ Public Class AgentTests
     End Function
 
     ' An apartment of a new property "Main House", managed by the agent and let to a tenant whose
-    ' rent paid the agent Commission. The apartment and tenant forms are mended elsewhere, so
-    ' these rows go into the database directly.
+    ' rent paid the agent Commission. These rows go into the database directly.
     Private Shared Sub LetApartment(ByVal AgentID As Integer, ByVal Apartment As String, ByVal Commission As Integer)
         Db.Scalar("INSERT INTO Property (Property_Name) VALUES ('Main House');" &
                   "INSERT INTO Apartment (Property_ID, Apartment_Name, Current_Rent, Rent_Duration, Agent_ID, Apartment_Status) VALUES (last_insert_rowid(), '" & Apartment & "', 150000, 'Yearly', " & AgentID & ", 'Occupied');" &
